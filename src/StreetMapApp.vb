@@ -87,13 +87,13 @@ Public Class StreetMapApp
                     "pri", _
                     New MapSuite.AreaSymbol( _
                         New Pen(Color.Black), _
-                        New TextureBrush(New Bitmap("..\sampledata\Textures\gold bar.bmp")))))
+                        New TextureBrush(New Bitmap("../sampledata/Textures/gold bar.bmp")))))
                 SymbolDisplayerPrivate.Symbols = LandTypeSymbols(2).Symbols
                 LandTypeSymbols.Add(New MapSuite.SymbolValueRenderer.Value( _
                     "park", _
                     New MapSuite.AreaSymbol( _
                         New Pen(Color.Black), _
-                        New TextureBrush(New Bitmap("..\sampledata\Textures\richgreenwood.bmp")))))
+                        New TextureBrush(New Bitmap("../sampledata/Textures/richgreenwood.bmp")))))
                 SymbolDisplayerPark.Symbols = LandTypeSymbols(3).Symbols
                 LandTypeSymbols.Add(New MapSuite.SymbolValueRenderer.Value( _
                     "airport", _
@@ -383,11 +383,11 @@ Public Class StreetMapApp
                 Dim dot As New PointSymbol(PointStyleEnum.Image)
                 ' Loaded from the working-directory-relative sampledata folder; New Bitmap throws
                 ' if the file is missing.
-                dot.BitMap = New Bitmap("..\sampledata\textures\greendot.gif")
+                dot.BitMap = New Bitmap("../sampledata/Textures/greendot.gif")
                 Dim save As New PointSymbol(PointStyleEnum.Image)
-                save.BitMap = New Bitmap("..\sampledata\textures\save.gif")
+                save.BitMap = New Bitmap("../sampledata/Textures/save.gif")
                 Dim star As New PointSymbol(PointStyleEnum.Image)
-                star.BitMap = New Bitmap("..\sampledata\textures\greenstar.gif")
+                star.BitMap = New Bitmap("../sampledata/Textures/greenstar.gif")
 
                 PointTypeSymbols.Add(New MapSuite.SymbolValueRenderer.Value("retail", dot))
                 ' Same index rule as the land-use legend: 0 retail, 1 apartments, 2 other.

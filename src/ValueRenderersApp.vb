@@ -41,7 +41,7 @@ Public Class ValueRenderersApp
                 Me.SymbolDisplayerLake.Symbols = hydropoly_r03_Lakes.Item(0).Symbols
                 ' The relative path resolves against the current working directory. If the bitmap
                 ' is missing, this throws and the rest of the Load handler is skipped.
-                hydropoly_r03_Lakes.Add(New MapSuite.SymbolValueRenderer.Value("Lake Dry", New MapSuite.AreaSymbol(New System.Drawing.Pen(System.Drawing.Color.FromArgb(0, 0, 0, 0)), New System.Drawing.TextureBrush(New System.Drawing.Bitmap("..\sampledata\Textures\rust pebbles.bmp")))))
+                hydropoly_r03_Lakes.Add(New MapSuite.SymbolValueRenderer.Value("Lake Dry", New MapSuite.AreaSymbol(New System.Drawing.Pen(System.Drawing.Color.FromArgb(0, 0, 0, 0)), New System.Drawing.TextureBrush(New System.Drawing.Bitmap("../sampledata/Textures/rust pebbles.bmp")))))
                 Me.SymbolDisplayerLakeDry.Symbols = hydropoly_r03_Lakes.Item(1).Symbols
                 hydropoly_r03_Lakes.Add(New MapSuite.SymbolValueRenderer.Value("Lake Intermittent", New MapSuite.AreaSymbol(New System.Drawing.Pen(System.Drawing.Color.FromArgb(0, 0, 0, 0)), New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.Percent20, System.Drawing.Color.Black, System.Drawing.Color.LightSkyBlue))))
                 Me.SymbolDisplayerLakeIntermittent.Symbols = hydropoly_r03_Lakes.Item(2).Symbols
