@@ -157,11 +157,12 @@ Public Class Layer
         Return ToTable(ids.Select(Function(id) Row(id)), withShapes)
     End Function
 
-    ''' <summary>Runs "select * from NAME [where FILTER] [order by FIELD]" on the layer's table.</summary>
+    ''' <summary>Runs "select * from NAME [where FILTER] [order by FIELD]" on the layer's table, in record order.</summary>
     Private Function QueryRows(ByVal sql As String) As DataRow()
         Dim m As Match = Regex.Match(sql, "^\s*select\s+\*\s+from\s+\w+(?:\s+where\s+(?<filter>.+?))?(?:\s+order\s+by\s+(?<sort>.+?))?\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
         If Not m.Success Then Throw New ArgumentException("Unsupported query: " & sql)
-        Return mTable.Select(m.Groups("filter").Value, m.Groups("sort").Value)
+        Dim sort As String = m.Groups("sort").Value
+        Return mTable.Select(m.Groups("filter").Value, If(sort = "", IdColumn, sort & ", " & IdColumn))
     End Function
 
     Private Function ToTable(ByVal rows As IEnumerable(Of DataRow), ByVal withShapes As Boolean) As DataTable
