@@ -475,7 +475,8 @@ Namespace WinformsLite
         ''' <summary>Prints the map, as large as the page's margins allow, on one page.</summary>
         Private Sub mPrintDocument_PrintPage(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs) Handles mPrintDocument.PrintPage
             Using image As Bitmap = RenderMap(Width, Height)
-                Dim m As Rectangle = e.MarginBounds
+                ' Mono's preview page keeps the paper upright even for landscape, so the map keeps within what is drawn.
+                Dim m As RectangleF = RectangleF.Intersect(e.MarginBounds, e.Graphics.VisibleClipBounds)
                 Dim scale As Single = Math.Min(m.Width / CSng(image.Width), m.Height / CSng(image.Height))
                 e.Graphics.DrawImage(image, m.X, m.Y, image.Width * scale, image.Height * scale)
             End Using

@@ -30,6 +30,7 @@ Module FormHost
     ''' <summary>Sends a mouse event (Down, Move or Up) at canvas pixels to a control.</summary>
     Sub Mouse(ByVal control As Control, ByVal what As String, ByVal x As Integer, ByVal y As Integer, Optional ByVal clicks As Integer = 1)
         Invoke(control, "OnMouse" & what, New MouseEventArgs(If(what = "Move", MouseButtons.None, MouseButtons.Left), clicks, x, y, 0))
+        Application.DoEvents()
     End Sub
 
     ''' <summary>Drags with the left button from one canvas point to another.</summary>
