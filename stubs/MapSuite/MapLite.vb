@@ -122,7 +122,7 @@ Namespace WinformsLite
 
         Private ReadOnly mLayers As LayerCollection
         Private ReadOnly mImageLayers As New Collection(Of ImageLayer)
-        Private ReadOnly mMapShapes As New MapShapeCollection
+        Private WithEvents mMapShapes As New MapShapeCollection
         Private ReadOnly mTrackPolygon As AreaTracker
         Private ReadOnly mTrackRectangle As RectangleTracker
         Private ReadOnly mTrackCircle As AreaTracker
@@ -317,6 +317,11 @@ Namespace WinformsLite
             End If
             mImage = Nothing
             MyBase.Refresh()
+        End Sub
+
+        Private Sub mMapShapes_Changed() Handles mMapShapes.Changed
+            mImage = Nothing
+            Invalidate()
         End Sub
 
         ''' <summary>Redraws the map shapes over the layers.</summary>

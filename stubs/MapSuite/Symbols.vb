@@ -496,22 +496,43 @@ Public Class PointMapShape
     End Function
 End Class
 
+''' <summary>The map's shapes; a change redraws the map.</summary>
 Public Class MapShapeCollection
     Inherits Collection(Of BaseMapShape)
+
+    Friend Event Changed()
 
     Public Overloads Sub Remove(ByVal index As Integer)
         RemoveAt(index)
     End Sub
 
     Public Sub SelectAll()
-        For Each s As BaseMapShape In Me
-            s.Selected = True
-        Next
+        SetSelected(True)
     End Sub
 
     Public Sub DeselectAll()
+        SetSelected(False)
+    End Sub
+
+    Private Sub SetSelected(ByVal selected As Boolean)
         For Each s As BaseMapShape In Me
-            s.Selected = False
+            s.Selected = selected
         Next
+        RaiseEvent Changed()
+    End Sub
+
+    Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As BaseMapShape)
+        MyBase.InsertItem(index, item)
+        RaiseEvent Changed()
+    End Sub
+
+    Protected Overrides Sub RemoveItem(ByVal index As Integer)
+        MyBase.RemoveItem(index)
+        RaiseEvent Changed()
+    End Sub
+
+    Protected Overrides Sub ClearItems()
+        MyBase.ClearItems()
+        RaiseEvent Changed()
     End Sub
 End Class
