@@ -450,50 +450,46 @@ Public MustInherit Class BaseMapShape
     Friend MustOverride Function GetShape() As BaseShape
 End Class
 
-Public Class AreaMapShape
+Public MustInherit Class BaseMapShape(Of T As BaseShape)
     Inherits BaseMapShape
-    Public Shape As BaseAreaShape
+    Public Shape As T
+
+    Protected Sub New(ByVal shape As T, ByVal symbol As BaseSymbol)
+        Me.Shape = shape
+        Me.Symbol = symbol
+    End Sub
+
+    Friend Overrides Function GetShape() As BaseShape
+        Return Shape
+    End Function
+End Class
+
+Public Class AreaMapShape
+    Inherits BaseMapShape(Of BaseAreaShape)
 
     Public Sub New(ByVal shape As BaseAreaShape)
         Me.New(shape, New AreaSymbol(New Pen(Color.Red, 2), New SolidBrush(Color.FromArgb(100, Color.Red))))
     End Sub
 
     Public Sub New(ByVal shape As BaseAreaShape, ByVal symbol As AreaSymbol)
-        Me.Shape = shape
-        Me.Symbol = symbol
+        MyBase.New(shape, symbol)
     End Sub
-
-    Friend Overrides Function GetShape() As BaseShape
-        Return Shape
-    End Function
 End Class
 
 Public Class LineMapShape
-    Inherits BaseMapShape
-    Public Shape As BaseLineShape
+    Inherits BaseMapShape(Of BaseLineShape)
 
     Public Sub New(ByVal shape As BaseLineShape, ByVal symbol As LineSymbol)
-        Me.Shape = shape
-        Me.Symbol = symbol
+        MyBase.New(shape, symbol)
     End Sub
-
-    Friend Overrides Function GetShape() As BaseShape
-        Return Shape
-    End Function
 End Class
 
 Public Class PointMapShape
-    Inherits BaseMapShape
-    Public Shape As BasePointShape
+    Inherits BaseMapShape(Of BasePointShape)
 
     Public Sub New(ByVal shape As BasePointShape, ByVal symbol As PointSymbol)
-        Me.Shape = shape
-        Me.Symbol = symbol
+        MyBase.New(shape, symbol)
     End Sub
-
-    Friend Overrides Function GetShape() As BaseShape
-        Return Shape
-    End Function
 End Class
 
 ''' <summary>The map's shapes; a change redraws the map.</summary>

@@ -177,6 +177,7 @@ Public Class QueryTests
                 counts.Add(expected.Length)
             Next
             Assert.Contains(counts, Function(c) c > 0)
+            Assert.Equal(Color.Red.ToArgb(), FormHost.Snapshot(form.Map1).GetPixel(CInt(p.X), CInt(p.Y)).ToArgb())
 
             form.RadioButtonTracts.Checked = True
             form.ComboBoxUnits.SelectedIndex = 6
@@ -224,12 +225,19 @@ Public Class QueryTests
         End Using
     End Sub
 
+    ''' <summary>The grid's county names, checked to run in alphabetical order.</summary>
+    Private Shared Function SortedNames(ByVal grid As DataTable) As List(Of String)
+        Dim names As List(Of String) = grid.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("NAME"))).ToList()
+        Assert.Equal(254, names.Count)
+        Assert.Equal(names.OrderBy(Function(n) n, StringComparer.OrdinalIgnoreCase), names)
+        Return names
+    End Function
+
     <Fact>
     Sub LayerInfoAppGridSortedByNameRowSelectsAndZooms()
         Using form As SampleApps.LayerInfoApp = FormHost.Open(Of SampleApps.LayerInfoApp)()
             Dim grid As DataTable = CType(form.DataGrid1.DataSource, DataTable)
-            Dim names As List(Of String) = grid.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("NAME"))).ToList()
-            Assert.Equal(names.OrderBy(Function(n) n, StringComparer.OrdinalIgnoreCase), names)
+            Dim names As List(Of String) = SortedNames(grid)
             Dim row As Integer = names.IndexOf("King")
             form.DataGrid1.CurrentCell = New DataGridCell(row, 0)
             Assert.Equal(New Integer() {101}, form.Map1.Layers(0).GetSelected())
@@ -243,8 +251,7 @@ Public Class QueryTests
     Sub ShapesFromTableGridSortedByNameRowAddsCountyShape()
         Using form As SampleApps.ShapesFromTable = FormHost.Open(Of SampleApps.ShapesFromTable)()
             Dim grid As DataTable = CType(form.DataGrid1.DataSource, DataTable)
-            Dim names As List(Of String) = grid.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("NAME"))).ToList()
-            Assert.Equal(names.OrderBy(Function(n) n, StringComparer.OrdinalIgnoreCase), names)
+            Dim names As List(Of String) = SortedNames(grid)
             form.DataGrid1.CurrentCell = New DataGridCell(names.IndexOf("King"), 0)
             Assert.Equal(1, form.Map1.MapShapes.Count)
             Dim shape As Polygon = CType(CType(form.Map1.MapShapes(0), MapSuite.AreaMapShape).Shape, Polygon)
