@@ -169,7 +169,7 @@ Public Class Layer
         Dim result As DataTable = mTable.Clone()
         For Each r As DataRow In rows
             Dim values() As Object = r.ItemArray
-            values(values.Length - 1) = GetShape(CInt(r(IdColumn)))
+            If withShapes Then values(values.Length - 1) = GetShape(CInt(r(IdColumn)))
             result.Rows.Add(values)
         Next
         If Not withShapes Then

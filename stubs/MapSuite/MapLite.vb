@@ -458,18 +458,19 @@ Namespace WinformsLite
                     e.Graphics.DrawRectangle(pen, DragRectangle())
                 End Using
             End If
-            Dim shape As BaseShape = Nothing, symbol As BaseSymbol = Nothing
+            Dim shape As BaseShape = Nothing, symbol As BaseSymbol = Nothing, drawing As Boolean = False
             For Each tracker As AreaTracker In New AreaTracker() {mTrackPolygon, mTrackRectangle, mTrackCircle, mTrackEllipse}
-                If tracker.Shape IsNot Nothing AndAlso Not (tracker Is mTrackRectangle AndAlso mTrackRectangle.ZoomTool) Then shape = tracker.Shape : symbol = tracker.AreaSymbol
+                If tracker.Shape Is Nothing Then Continue For
+                drawing = True
+                If Not (tracker Is mTrackRectangle AndAlso mTrackRectangle.ZoomTool) Then shape = tracker.Shape : symbol = tracker.AreaSymbol
             Next
             If mTrackLine.Points IsNot Nothing Then
+                drawing = True
                 shape = New LineShape(Factory.CreateLineString(mTrackLine.Points.Select(Function(p) New NetTopologySuite.Geometries.Coordinate(p.X, p.Y)).ToArray()))
                 symbol = mTrackLine.LineSymbol
             End If
             If shape IsNot Nothing Then DrawShape(shape, symbol, e.Graphics)
-            If mTrackLine.Points IsNot Nothing OrElse mTrackPolygon.Shape IsNot Nothing OrElse mTrackRectangle.Shape IsNot Nothing OrElse mTrackCircle.Shape IsNot Nothing OrElse mTrackEllipse.Shape IsNot Nothing Then
-                RaiseEvent TrackShapesDraw(mPointer.X, mPointer.Y, e.Graphics)
-            End If
+            If drawing Then RaiseEvent TrackShapesDraw(mPointer.X, mPointer.Y, e.Graphics)
             MyBase.OnPaint(e)
         End Sub
 
