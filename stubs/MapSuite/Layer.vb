@@ -103,6 +103,12 @@ Public Class Layer
             e.ExpandToInclude(g.EnvelopeInternal)
         Next
         mExtent = New RectangleR(e.MinX, e.MinY, e.MaxX, e.MaxY)
+        ' A new layer shows its selection in yellow, in a symbol of its shape kind.
+        Select Case mGeometries(0).Dimension
+            Case NetTopologySuite.Geometries.Dimension.Surface : mSelectSymbols.Add(New AreaSymbol(New Pen(Color.Black, 1), New SolidBrush(Color.Yellow)))
+            Case NetTopologySuite.Geometries.Dimension.Curve : mSelectSymbols.Add(New LineSymbol(New Pen(Color.Yellow, 5)))
+            Case Else : mSelectSymbols.Add(New PointSymbol(PointStyleEnum.Circle, New Pen(Color.Black, 1), New SolidBrush(Color.Yellow), 11))
+        End Select
     End Sub
 
     Public ReadOnly Property ShapeName() As String
@@ -145,27 +151,33 @@ Public Class Layer
 
     ''' <summary>The record ids that meet the query, in its order.</summary>
     Public Function DataQuery(ByVal sql As String) As Integer()
-        Return QueryRows(sql).Select(Function(r) CInt(r(IdColumn))).ToArray()
+        Return QueryRows(ParseQuery(sql)).Select(Function(r) CInt(r(IdColumn))).ToArray()
     End Function
 
-    ''' <summary>The attributes of the records that meet the query; withShapes adds the id and shape columns.</summary>
+    ''' <summary>The query's columns of the records that meet it; withShapes adds the id and shape columns.</summary>
     Public Function DataQuery(ByVal sql As String, ByVal withShapes As Boolean) As DataTable
-        Return ToTable(QueryRows(sql), withShapes)
+        Dim m As Match = ParseQuery(sql)
+        Return ToTable(QueryRows(m), withShapes, m.Groups("columns").Value)
     End Function
 
     Public Function DataQuery(ByVal ids() As Integer, ByVal withShapes As Boolean) As DataTable
-        Return ToTable(ids.Select(Function(id) Row(id)), withShapes)
+        Return ToTable(ids.Select(Function(id) Row(id)), withShapes, "*")
     End Function
 
-    ''' <summary>Runs "select * from NAME [where FILTER] [order by FIELD]" on the layer's table, in record order.</summary>
-    Private Function QueryRows(ByVal sql As String) As DataRow()
-        Dim m As Match = Regex.Match(sql, "^\s*select\s+\*\s+from\s+\w+(?:\s+where\s+(?<filter>.+?))?(?:\s+order\s+by\s+(?<sort>.+?))?\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+    ''' <summary>Reads "select * | FIELD, ... from NAME [where FILTER] [order by FIELD]".</summary>
+    Private Shared Function ParseQuery(ByVal sql As String) As Match
+        Dim m As Match = Regex.Match(sql, "^\s*select\s+(?<columns>.+?)\s+from\s+\w+(?:\s+where\s+(?<filter>.+?))?(?:\s+order\s+by\s+(?<sort>.+?))?\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
         If Not m.Success Then Throw New ArgumentException("Unsupported query: " & sql)
+        Return m
+    End Function
+
+    ''' <summary>Runs the query's filter and order on the layer's table, in record order.</summary>
+    Private Function QueryRows(ByVal m As Match) As DataRow()
         Dim sort As String = m.Groups("sort").Value
         Return mTable.Select(m.Groups("filter").Value, If(sort = "", IdColumn, sort & ", " & IdColumn))
     End Function
 
-    Private Function ToTable(ByVal rows As IEnumerable(Of DataRow), ByVal withShapes As Boolean) As DataTable
+    Private Function ToTable(ByVal rows As IEnumerable(Of DataRow), ByVal withShapes As Boolean, ByVal columns As String) As DataTable
         Dim result As DataTable = mTable.Clone()
         For Each r As DataRow In rows
             Dim values() As Object = r.ItemArray
@@ -176,7 +188,10 @@ Public Class Layer
             result.Columns.Remove(ShapeColumn)
             result.Columns.Remove(IdColumn)
         End If
-        Return result
+        If columns = "*" Then Return result
+        Dim names As List(Of String) = columns.Split(","c).Select(Function(c) c.Trim()).ToList()
+        If withShapes Then names.AddRange({IdColumn, ShapeColumn})
+        Return result.DefaultView.ToTable(False, names.ToArray())
     End Function
 
     Public Sub Selects(ByVal ids() As Integer)

@@ -133,6 +133,7 @@ Namespace WinformsLite
         Private mExtent As RectangleR
         Private mReported As RectangleR
         Private ReadOnly mHistory As New List(Of RectangleR)
+        Private mPainted As Boolean
         Private mImage As Bitmap
         ' Mouse state: the drag start, the clicked vertices, the pointer.
         Private mDragStart As Point?
@@ -235,13 +236,13 @@ Namespace WinformsLite
             End Get
         End Property
 
-        ''' <summary>The extent shown; the full extent until one is set.</summary>
+        ''' <summary>The extent shown; the full extent until one is set. The history keeps only extents that were drawn.</summary>
         Public Property CurrentExtent() As RectangleR
             Get
                 Return If(mExtent, FullExtent).Copy()
             End Get
             Set(ByVal value As RectangleR)
-                mHistory.Add(CurrentExtent)
+                If mPainted Then mHistory.Add(CurrentExtent)
                 ShowExtent(value)
             End Set
         End Property
@@ -445,6 +446,7 @@ Namespace WinformsLite
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             If mImage Is Nothing OrElse mImage.Width <> Math.Max(Width, 1) OrElse mImage.Height <> Math.Max(Height, 1) Then mImage = RenderMap(Width, Height)
+            mPainted = True
             Dim offset As New Point(0, 0)
             If mMode = ModeType.Pan AndAlso mDragStart.HasValue Then
                 offset = New Point(mPointer.X - mDragStart.Value.X, mPointer.Y - mDragStart.Value.Y)
@@ -487,6 +489,14 @@ Namespace WinformsLite
                 e.Graphics.DrawImage(image, m.X, m.Y, image.Width * scale, image.Height * scale)
             End Using
             e.HasMorePages = False
+        End Sub
+
+        ''' <summary>
+        ''' Mono's print preview leaves its controller on the document and a later preview prints into
+        ''' that old one, so the document gets its own controller back once this print is over.
+        ''' </summary>
+        Private Sub mPrintDocument_EndPrint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs) Handles mPrintDocument.EndPrint
+            BeginInvoke(New MethodInvoker(Sub() mPrintDocument.PrintController = New Printing.StandardPrintController()))
         End Sub
 
 #End Region
@@ -608,7 +618,7 @@ Namespace WinformsLite
                     EndTracking()
                     Dim extent As RectangleR = CurrentExtent
                     extent.Offset(start.X - pointer.X, start.Y - pointer.Y)
-                    CurrentExtent = extent
+                    If moved Then CurrentExtent = extent
                 Case Else
                     UpdateTracking()
                     Dim shape As BaseShape = If(mMode = ModeType.TrackRectangle, mTrackRectangle.Shape, If(mMode = ModeType.TrackCircle, mTrackCircle.Shape, mTrackEllipse.Shape))

@@ -242,6 +242,44 @@ Public Class DrawingTests
         End Using
     End Sub
 
+    <Fact>
+    Sub SecondPrintPreviewAlsoShowsTheMap()
+        Using form As SampleApps.StreetMapApp = FormHost.Open(Of SampleApps.StreetMapApp)()
+            Dim shots As New List(Of Bitmap)
+            Dim closer As New Timer With {.Interval = 300}
+            AddHandler closer.Tick, Sub()
+                                        For Each f As PrintPreviewDialog In Application.OpenForms.OfType(Of PrintPreviewDialog)().ToList()
+                                            shots.Add(FormHost.Snapshot(f.PrintPreviewControl))
+                                            f.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            FormHost.ClickButton(form.ToolBar1, "Print")
+            FormHost.ClickButton(form.ToolBar1, "Print")
+            closer.Stop()
+            Dim shot As Bitmap = shots(1), background As Color = shot.GetPixel(0, 0)
+            Dim mapPixels As Integer = (From x In Enumerable.Range(0, shot.Width) From y In Enumerable.Range(0, shot.Height) Let c As Color = shot.GetPixel(x, y)
+                                        Where c.ToArgb() <> background.ToArgb() AndAlso c.ToArgb() <> Color.White.ToArgb()).Count()
+            Assert.True(mapPixels > 500, mapPixels.ToString())
+        End Using
+    End Sub
+
+    <Fact>
+    Sub SpatialQueriesAppDrawsSelectedCountiesInTheSelectionColour()
+        Using form As SampleApps.SpatialQueriesApp = FormHost.Open(Of SampleApps.SpatialQueriesApp)()
+            form.ComboBoxSpatialRules.SelectedIndex = 3
+            Dim county As RectangleR = CType(form.Map1.Layers(0).GetShape(50), Polygon).Envelope.ToRectangleR()
+            Dim p As PointF = form.Map1.ToCanvasCoordinate(county.MinX + (county.MaxX - county.MinX) / 4, county.MinY + (county.MaxY - county.MinY) / 4)
+            FormHost.ClickButton(form.ToolBar1, "Point")
+            FormHost.Mouse(form.Map1, "Down", CInt(p.X), CInt(p.Y))
+            FormHost.Mouse(form.Map1, "Up", CInt(p.X), CInt(p.Y))
+            Assert.Equal(New Integer() {50}, form.Map1.Layers(0).GetSelected())
+            Dim selected As Color = ColorAt(form.Map1, Centre(county).X, Centre(county).Y)
+            Near(Color.LightSkyBlue, ColorAt(form.Map1, Centre(county).X + (county.MaxX - county.MinX), Centre(county).Y))
+            Assert.True(Math.Abs(CInt(selected.B) - Color.LightSkyBlue.B) > 100, selected.ToString())
+        End Using
+    End Sub
+
     ''' <summary>The bar is 1, 2 or 5 times a power of ten metres long at the map's scale.</summary>
     <Theory>
     <InlineData("DistanceQueriesApp")>

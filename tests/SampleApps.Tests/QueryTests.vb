@@ -66,6 +66,20 @@ Public Class QueryTests
     End Sub
 
     <Fact>
+    Sub SQLAppTypedQueryWithAColumnList()
+        Using form As SampleApps.SQLApp = FormHost.Open(Of SampleApps.SQLApp)()
+            form.txtSQL.Text = "Select NAME, POP2001 from texascounties where POP2001 > 500000"
+            form.cmdExecute.PerformClick()
+            Dim grid As DataTable = CType(form.DataGrid1.DataSource, DataTable)
+            Assert.Equal(New String() {"NAME", "POP2001"}, grid.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
+            Dim expected As Integer() = form.Map1.Layers(0).DataQuery("select * from texascounties where POP2001 > 500000")
+            Assert.NotEmpty(expected)
+            Assert.Equal(expected.Length, grid.Rows.Count)
+            Assert.Equal(expected, form.Map1.Layers(0).GetSelected())
+        End Using
+    End Sub
+
+    <Fact>
     Sub ComboQuerySelectsCountiesWithinTheRectangleThatMeetTheSql()
         Using form As SampleApps.ComboQuery = FormHost.Open(Of SampleApps.ComboQuery)()
             form.cmbQuery.SelectedIndex = 1
@@ -244,6 +258,16 @@ Public Class QueryTests
             Dim county As RectangleR = Box(form.Map1.Layers(0), 101), shown As RectangleR = form.Map1.CurrentExtent
             Assert.Equal(3 * (county.MaxX - county.MinX), shown.MaxX - shown.MinX, 6)
             Assert.Equal((county.MinY + county.MaxY) / 2, (shown.MinY + shown.MaxY) / 2, 6)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub ShapesFromTablePreviousExtentRightAfterStartKeepsTheExtent()
+        Using form As SampleApps.ShapesFromTable = FormHost.Open(Of SampleApps.ShapesFromTable)()
+            Dim start As RectangleR = form.Map1.CurrentExtent
+            FormHost.ClickButton(form.ToolBar1, "PE")
+            Dim e As RectangleR = form.Map1.CurrentExtent
+            Assert.Equal(New Double() {start.MinX, start.MinY, start.MaxX, start.MaxY}, New Double() {e.MinX, e.MinY, e.MaxX, e.MaxY})
         End Using
     End Sub
 

@@ -30,6 +30,10 @@ Public Class TrackingTests
             Dim moved As RectangleR = m.CurrentExtent
             Assert.Equal(e.MinX + a.X - b.X, moved.MinX, 9)
             Assert.Equal(e.MinY + a.Y - b.Y, moved.MinY, 9)
+            ' A click that does not move the map is no step back.
+            FormHost.Drag(m, 200, 150, 200, 150)
+            FormHost.ClickButton(form.ToolBar1, "PE")
+            Assert.Equal(e.MinX, m.CurrentExtent.MinX, 9)
         End Using
     End Sub
 
