@@ -161,9 +161,7 @@ Namespace Geometry
         Friend Shared Function FromGeometry(ByVal g As NetTopologySuite.Geometries.Geometry) As BaseShape
             If TypeOf g Is NetTopologySuite.Geometries.Point Then Return New PointShape(g.Coordinate.X, g.Coordinate.Y)
             If g.Dimension = Dimension.Curve Then Return New LineShape(g)
-            If g.Dimension = Dimension.Surface Then Return New Polygon(g)
-            If g.NumPoints > 0 Then Return New PointShape(g.Coordinate.X, g.Coordinate.Y)
-            Return Nothing
+            Return New Polygon(g)
         End Function
 
         ''' <summary>The parts of the shape, each a list of world points.</summary>

@@ -79,15 +79,14 @@ Public Class Layer
         path = path.Replace("\", "/")
         mShapeName = IO.Path.GetFileNameWithoutExtension(path)
         Dim rows As New List(Of Object())
-        Using reader = Shapefile.OpenRead(path)
+        Using reader As Shapefiles.Readers.ShapefileReader = Shapefile.OpenRead(path)
             While reader.Read()
                 mGeometries.Add(reader.Geometry)
                 rows.Add(reader.Fields.Select(Function(f) f.Value).ToArray())
             End While
             For i As Integer = 0 To reader.Fields.Count - 1
                 Dim column As Integer = i
-                Dim sample As Object = rows.Select(Function(r) r(column)).FirstOrDefault(Function(v) v IsNot Nothing)
-                mTable.Columns.Add(reader.Fields(i).Name, If(sample Is Nothing, GetType(String), sample.GetType()))
+                mTable.Columns.Add(reader.Fields(i).Name, rows.Select(Function(r) r(column)).First(Function(v) v IsNot Nothing).GetType())
             Next
         End Using
         mTable.Columns.Add(IdColumn, GetType(Integer))

@@ -46,20 +46,13 @@ Namespace WinformsLite
             End Set
         End Property
 
-        Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
-            MyBase.OnTextChanged(e)
-            Invalidate()
-        End Sub
-
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             Dim g As Graphics = e.Graphics
             g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
             g.Clear(CanvasColor)
             Dim inner As Rectangle = Rectangle.Inflate(ClientRectangle, -4, -4)
             Dim centre As New PointF(Width / 2.0F, Height / 2.0F)
-            Dim all As New List(Of BaseSymbol)(mSymbols)
-            If Symbol IsNot Nothing Then all.Add(Symbol)
-            For Each s As BaseSymbol In all
+            For Each s As BaseSymbol In mSymbols
                 Dim part() As PointF
                 If TypeOf s Is AreaSymbol Then
                     part = New PointF() {inner.Location, New PointF(inner.Right, inner.Top), New PointF(inner.Right, inner.Bottom), New PointF(inner.Left, inner.Bottom), inner.Location}
@@ -70,9 +63,7 @@ Namespace WinformsLite
                 End If
                 s.Draw(g, New List(Of PointF()) From {part})
             Next
-            Dim texts As New List(Of TextSymbol)(mTextSymbols)
-            If TextSymbol IsNot Nothing Then texts.Add(TextSymbol)
-            For Each t As TextSymbol In texts
+            For Each t As TextSymbol In mTextSymbols
                 ' The label's offsets from its feature are taken back, so the text sits in the middle.
                 t.Draw(g, Text, New PointF(centre.X - t.XOffset, centre.Y - t.YOffset), 0, New List(Of PointF()))
             Next

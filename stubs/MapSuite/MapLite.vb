@@ -353,7 +353,7 @@ Namespace WinformsLite
             Using g As Graphics = Graphics.FromImage(bmp)
                 g.SmoothingMode = SmoothingMode
                 g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
-                If CanvasBrush IsNot Nothing Then g.FillRectangle(CanvasBrush, 0, 0, w, h) Else g.Clear(CanvasColor)
+                g.Clear(CanvasColor)
                 For Each image As ImageLayer In mImageLayers
                     Dim ie As RectangleR = image.Extent
                     Dim a As PointF = ToCanvas(ie.MinX, ie.MaxY, extent, w, h), b As PointF = ToCanvas(ie.MaxX, ie.MinY, extent, w, h)
@@ -388,8 +388,8 @@ Namespace WinformsLite
                 RaiseEvent AfterLabelsOfLayersDraw(g)
                 Dim highlight As New Pen(Color.FromArgb(180, Color.Cyan), 4)
                 For Each mapShape As BaseMapShape In mMapShapes
-                    If mapShape.GetShape() Is Nothing Then Continue For
-                    Dim sp As List(Of PointF()) = CanvasParts(mapShape.GetShape(), extent, w, h)
+                    If mapShape.Shape Is Nothing Then Continue For
+                    Dim sp As List(Of PointF()) = CanvasParts(mapShape.Shape, extent, w, h)
                     mapShape.Symbol.Draw(g, sp)
                     If mapShape.Selected Then
                         If TypeOf mapShape Is PointMapShape Then
@@ -541,11 +541,6 @@ Namespace WinformsLite
                         UpdateTracking()
                     End If
             End Select
-        End Sub
-
-        Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
-            MyBase.OnDoubleClick(e)
-            If mMode = ModeType.TrackLine OrElse mMode = ModeType.TrackPolygon Then FinishVertices()
         End Sub
 
         Private Sub FinishVertices()

@@ -149,8 +149,6 @@ Public Class PointSymbol
         Select Case Style
             Case PointStyleEnum.Square
                 path.AddRectangle(New RectangleF(-r, -r, Size, Size))
-            Case PointStyleEnum.Triangle
-                path.AddPolygon(New PointF() {New PointF(0, -r), New PointF(r, r), New PointF(-r, r)})
             Case PointStyleEnum.Ellipse
                 path.AddEllipse(-r, -r * 0.6F, Size, Size * 0.6F)
             Case PointStyleEnum.Asterisk
@@ -339,7 +337,6 @@ Public Class SymbolClassBreakRenderer
     End Sub
 
     Friend Overrides Function SymbolsFor(ByVal row As DataRow) As SymbolCollection
-        If IsDBNull(row(mFieldName)) Then Return Nothing
         Dim v As Double = Convert.ToDouble(row(mFieldName))
         For Each b As ClassBreak In mBreaks.OrderBy(Function(x) x.Value)
             If v < b.Value Then Return b.BelowBreakSymbols
@@ -445,27 +442,18 @@ End Class
 
 ''' <summary>A shape drawn over the map's layers, highlighted while selected.</summary>
 Public MustInherit Class BaseMapShape
+    Public Shape As BaseShape
     Friend Selected As Boolean
     Friend Symbol As BaseSymbol
-    Friend MustOverride Function GetShape() As BaseShape
-End Class
 
-Public MustInherit Class BaseMapShape(Of T As BaseShape)
-    Inherits BaseMapShape
-    Public Shape As T
-
-    Protected Sub New(ByVal shape As T, ByVal symbol As BaseSymbol)
+    Protected Sub New(ByVal shape As BaseShape, ByVal symbol As BaseSymbol)
         Me.Shape = shape
         Me.Symbol = symbol
     End Sub
-
-    Friend Overrides Function GetShape() As BaseShape
-        Return Shape
-    End Function
 End Class
 
 Public Class AreaMapShape
-    Inherits BaseMapShape(Of BaseAreaShape)
+    Inherits BaseMapShape
 
     Public Sub New(ByVal shape As BaseAreaShape)
         Me.New(shape, New AreaSymbol(New Pen(Color.Red, 2), New SolidBrush(Color.FromArgb(100, Color.Red))))
@@ -477,7 +465,7 @@ Public Class AreaMapShape
 End Class
 
 Public Class LineMapShape
-    Inherits BaseMapShape(Of BaseLineShape)
+    Inherits BaseMapShape
 
     Public Sub New(ByVal shape As BaseLineShape, ByVal symbol As LineSymbol)
         MyBase.New(shape, symbol)
@@ -485,14 +473,14 @@ Public Class LineMapShape
 End Class
 
 Public Class PointMapShape
-    Inherits BaseMapShape(Of BasePointShape)
+    Inherits BaseMapShape
 
     Public Sub New(ByVal shape As BasePointShape, ByVal symbol As PointSymbol)
         MyBase.New(shape, symbol)
     End Sub
 End Class
 
-''' <summary>The map's shapes; a change redraws the map.</summary>
+''' <summary>The map's shapes; selecting or deselecting them all redraws the map.</summary>
 Public Class MapShapeCollection
     Inherits Collection(Of BaseMapShape)
 
@@ -514,21 +502,6 @@ Public Class MapShapeCollection
         For Each s As BaseMapShape In Me
             s.Selected = selected
         Next
-        RaiseEvent Changed()
-    End Sub
-
-    Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As BaseMapShape)
-        MyBase.InsertItem(index, item)
-        RaiseEvent Changed()
-    End Sub
-
-    Protected Overrides Sub RemoveItem(ByVal index As Integer)
-        MyBase.RemoveItem(index)
-        RaiseEvent Changed()
-    End Sub
-
-    Protected Overrides Sub ClearItems()
-        MyBase.ClearItems()
         RaiseEvent Changed()
     End Sub
 End Class

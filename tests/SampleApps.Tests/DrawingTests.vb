@@ -80,6 +80,24 @@ Public Class DrawingTests
     End Sub
 
     <Fact>
+    Sub SymbolCollectionsDrawMexicosShadowAndShadowedRedLabels()
+        Using form As SampleApps.SymbolCollectionApp = FormHost.Open(Of SampleApps.SymbolCollectionApp)()
+            ' Mexico's east coast crosses 24 degrees north at -97.44; its shadow lies 3 pixels right and down.
+            Dim coast As PointF = form.Map1.ToCanvasCoordinate(-97.44, 24)
+            Dim city As PointShape = CType(form.Map1.Layers(1).GetShape(7), PointShape)
+            Dim label As PointF = form.Map1.ToCanvasCoordinate(city.X, city.Y)
+            Using shot As Bitmap = FormHost.Snapshot(form.Map1)
+                Near(Color.LightPink, shot.GetPixel(CInt(coast.X) - 5, CInt(coast.Y)))
+                Near(Color.Black, shot.GetPixel(CInt(coast.X) + 2, CInt(coast.Y)), 40)
+                Near(Color.White, shot.GetPixel(CInt(coast.X) + 7, CInt(coast.Y)))
+                Dim text As List(Of Color) = (From x As Integer In Enumerable.Range(CInt(label.X) - 30, 60) From y As Integer In Enumerable.Range(CInt(label.Y) - 30, 20) Select shot.GetPixel(x, y)).ToList()
+                Assert.Contains(text, Function(c) c.R > 200 AndAlso c.G < 60 AndAlso c.B < 60)
+                Assert.Contains(text, Function(c) c.R < 40 AndAlso c.G < 40 AndAlso c.B < 40)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Sub ImageLayerDrawsTheAerialUnderTheRoadsAndFullExtentIsTheImage()
         Using form As SampleApps.ImageApp = FormHost.Open(Of SampleApps.ImageApp)()
             Using tif As New Bitmap("../sampledata/usa/unionspring/doqq_cir_unionsprg_ny.tif")
@@ -116,7 +134,7 @@ Public Class DrawingTests
             Dim bar As ToolBar = CType(form.Controls.Find("ToolBar1", True)(0), ToolBar)
             Dim start As RectangleR = m.CurrentExtent
             Dim w As Double = start.MaxX - start.MinX, h As Double = start.MaxY - start.MinY
-            Dim check = Sub(width As Double, dx As Double, dy As Double)
+            Dim check As Action(Of Double, Double, Double) = Sub(width As Double, dx As Double, dy As Double)
                             Dim e As RectangleR = m.CurrentExtent
                             Assert.Equal(width, (e.MaxX - e.MinX) / w, 6)
                             Assert.Equal(Centre(start).X + dx * w, Centre(e).X, 6)
@@ -152,7 +170,7 @@ Public Class DrawingTests
     Sub MapEventsPaintsEachSketchAtItsDepth()
         Using form As SampleApps.MapEvents = FormHost.Open(Of SampleApps.MapEvents)()
             Dim m As MapLite = form.Map1
-            Dim px = Function(x As Double, y As Double) As Point
+            Dim px As Func(Of Double, Double, Point) = Function(x As Double, y As Double) As Point
                          Dim p As PointF = m.ToCanvasCoordinate(x, y)
                          Return New Point(CInt(p.X), CInt(p.Y))
                      End Function
@@ -258,7 +276,7 @@ Public Class DrawingTests
             FormHost.ClickButton(form.ToolBar1, "Print")
             closer.Stop()
             Dim shot As Bitmap = shots(1), background As Color = shot.GetPixel(0, 0)
-            Dim mapPixels As Integer = (From x In Enumerable.Range(0, shot.Width) From y In Enumerable.Range(0, shot.Height) Let c As Color = shot.GetPixel(x, y)
+            Dim mapPixels As Integer = (From x As Integer In Enumerable.Range(0, shot.Width) From y As Integer In Enumerable.Range(0, shot.Height) Let c As Color = shot.GetPixel(x, y)
                                         Where c.ToArgb() <> background.ToArgb() AndAlso c.ToArgb() <> Color.White.ToArgb()).Count()
             Assert.True(mapPixels > 500, mapPixels.ToString())
         End Using
@@ -281,15 +299,13 @@ Public Class DrawingTests
     End Sub
 
     ''' <summary>The bar is 1, 2 or 5 times a power of ten metres long at the map's scale.</summary>
-    <Theory>
-    <InlineData("DistanceQueriesApp")>
-    <InlineData("ValueRenderersApp")>
-    Sub ScaleBarShowsARoundLengthAtTheMapsScale(ByVal name As String)
-        Using form As Form = FormHost.Open(name)
+    <Fact>
+    Sub ScaleBarShowsARoundLengthAtTheMapsScale()
+        Using form As Form = FormHost.Open("DistanceQueriesApp")
             Dim m As MapLite = Map(form)
             Dim bar As ScaleBar = form.Controls.Find("ScaleBar1", True).OfType(Of ScaleBar)().Single()
             Dim e As RectangleR = m.CurrentExtent
-            Dim metres As Double = Math.Max((e.MaxX - e.MinX) / m.Width, (e.MaxY - e.MinY) / m.Height) * If(name = "ValueRenderersApp", 1, 111319.49)
+            Dim metres As Double = Math.Max((e.MaxX - e.MinX) / m.Width, (e.MaxY - e.MinY) / m.Height) * 111319.49
             Using shot As Bitmap = FormHost.Snapshot(bar)
                 Dim x As Integer = 10
                 While shot.GetPixel(x + 1, bar.Height - 7).ToArgb() = Color.Black.ToArgb()

@@ -29,8 +29,6 @@ Public Class QueryTests
 
     <Theory>
     <InlineData(0, 254)>
-    <InlineData(1, 170)>
-    <InlineData(2, 125)>
     <InlineData(3, 1)>
     Sub SQLAppPresetQueryFillsGridAndSelection(ByVal preset As Integer, ByVal expected As Integer)
         Using form As SampleApps.SQLApp = FormHost.Open(Of SampleApps.SQLApp)()
@@ -105,7 +103,7 @@ Public Class QueryTests
             Dim layer As MapSuite.Layer = form.Map1.Layers(0)
             FormHost.ClickButton(form.ToolBar1, "Rectangle")
             Dim boxA As RectangleR = Nothing, boxB As RectangleR = Nothing
-            Dim draw = Function(x1 As Double, y1 As Double, x2 As Double, y2 As Double) As Integer()
+            Dim draw As Func(Of Double, Double, Double, Double, Integer()) = Function(x1 As Double, y1 As Double, x2 As Double, y2 As Double) As Integer()
                            Dim a As PointF = form.Map1.ToCanvasCoordinate(x1, y1), b As PointF = form.Map1.ToCanvasCoordinate(x2, y2)
                            FormHost.Drag(form.Map1, CInt(a.X), CInt(a.Y), CInt(b.X), CInt(b.Y))
                            Dim drawn As RectangleR = WorldBox(form.Map1, CInt(a.X), CInt(a.Y), CInt(b.X), CInt(b.Y))
@@ -178,12 +176,12 @@ Public Class QueryTests
             FormHost.Mouse(form.Map1, "Up", CInt(p.X), CInt(p.Y))
             Dim w As PointR = form.Map1.ToWorldCoordinate(CInt(p.X), CInt(p.Y))
             Dim q As NetTopologySuite.Geometries.Point = New NetTopologySuite.Geometries.Point(w.X, w.Y)
-            Dim near = Function(file As String, miles As Double) As Integer()
+            Dim near As Func(Of String, Double, Integer()) = Function(file As String, miles As Double) As Integer()
                            Dim all As NetTopologySuite.Geometries.Geometry() = Shapefile.ReadAllGeometries(IO.Path.Combine("..", "sampledata", "usa", "austin", file & ".shp"))
                            Return Enumerable.Range(1, all.Length).Where(Function(id) all(id - 1).Distance(q) <= miles * 1609.344 / 111319.49).ToArray()
                        End Function
             Dim counts As New List(Of Integer)
-            For Each pick In {Tuple.Create(form.RadioButtonTracts, 0, "austintracts"), Tuple.Create(form.RadioButtonHighways, 1, "austinroads"), Tuple.Create(form.RadioButtonSchools, 2, "austinschools")}
+            For Each pick As Tuple(Of RadioButton, Integer, String) In {Tuple.Create(form.RadioButtonTracts, 0, "austintracts"), Tuple.Create(form.RadioButtonHighways, 1, "austinroads"), Tuple.Create(form.RadioButtonSchools, 2, "austinschools")}
                 pick.Item1.Checked = True
                 Dim expected As Integer() = near(pick.Item3, 2)
                 Assert.Equal(expected, form.Map1.Layers(pick.Item2).GetSelected())

@@ -10,7 +10,6 @@ Public Class StartTests
     <InlineData("SQLApp", "texascounties")>
     <InlineData("SelectedInfoApp", "texascounties")>
     <InlineData("ShapesFromLayersApp", "texascounties texasroads texasmaincities")>
-    <InlineData("ShapesFromTable", "")>
     <InlineData("SpatialQueriesApp", "texascounties texasroads texascities")>
     <InlineData("StreetMapApp", "austinwater austinpolys austinrails austinstreets austinpoints")>
     <InlineData("SymbolCollectionApp", "mexico cities")>

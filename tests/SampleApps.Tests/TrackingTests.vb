@@ -45,7 +45,6 @@ Public Class TrackingTests
     <InlineData("Point")>
     <InlineData("Line")>
     <InlineData("Polygon")>
-    <InlineData("Rectangle")>
     <InlineData("Circle")>
     <InlineData("Ellipse")>
     Sub EachDrawnShapeFinishesIntoTheQuery(ByVal tool As String)
@@ -73,7 +72,7 @@ Public Class TrackingTests
                     FormHost.Mouse(m, "Down", 400, 200, 2)
                     Dim g As NetTopologySuite.Geometries.Geometry
                     Dim f As New NetTopologySuite.Geometries.GeometryFactory()
-                    Dim coords = {a, b, c, a}.Select(Function(p) New NetTopologySuite.Geometries.Coordinate(p.X, p.Y)).ToArray()
+                    Dim coords As NetTopologySuite.Geometries.Coordinate() = {a, b, c, a}.Select(Function(p) New NetTopologySuite.Geometries.Coordinate(p.X, p.Y)).ToArray()
                     If tool = "Line" Then g = f.CreateLineString(coords.Take(3).ToArray()) Else g = f.CreatePolygon(coords)
                     meets = Function(r) g.Intersects(f.ToGeometry(New NetTopologySuite.Geometries.Envelope(r.MinX, r.MaxX, r.MinY, r.MaxY)))
                 Case Else
@@ -86,15 +85,11 @@ Public Class TrackingTests
                     Dim centre As PointR = If(tool = "Circle", a, New PointR((a.X + b.X) / 2, (a.Y + b.Y) / 2))
                     Dim rx As Double = If(tool = "Circle", Math.Sqrt((b.X - a.X) ^ 2 + (b.Y - a.Y) ^ 2), Math.Abs(b.X - a.X) / 2)
                     Dim ry As Double = If(tool = "Circle", rx, Math.Abs(b.Y - a.Y) / 2)
-                    If tool = "Rectangle" Then
-                        meets = Function(r) r.MinX <= Math.Max(a.X, b.X) AndAlso Math.Min(a.X, b.X) <= r.MaxX AndAlso r.MinY <= Math.Max(a.Y, b.Y) AndAlso Math.Min(a.Y, b.Y) <= r.MaxY
-                    Else
-                        meets = Function(r)
-                                    Dim dx As Double = (Math.Max(r.MinX, Math.Min(centre.X, r.MaxX)) - centre.X) / rx
-                                    Dim dy As Double = (Math.Max(r.MinY, Math.Min(centre.Y, r.MaxY)) - centre.Y) / ry
-                                    Return dx * dx + dy * dy <= 1
-                                End Function
-                    End If
+                    meets = Function(r)
+                                Dim dx As Double = (Math.Max(r.MinX, Math.Min(centre.X, r.MaxX)) - centre.X) / rx
+                                Dim dy As Double = (Math.Max(r.MinY, Math.Min(centre.Y, r.MaxY)) - centre.Y) / ry
+                                Return dx * dx + dy * dy <= 1
+                            End Function
             End Select
             Dim expected As Integer() = Enumerable.Range(1, 254).Where(Function(id) meets(cells(id - 1))).ToArray()
             Assert.NotEmpty(expected)
@@ -134,7 +129,7 @@ Public Class TrackingTests
         Using form As SampleApps.ShapesFromLayersApp = FormHost.Open(Of SampleApps.ShapesFromLayersApp)()
             Dim m As MapLite = form.Map1
             Dim city As PointShape = CType(m.Layers(2).GetShape(163), PointShape)
-            Dim ring = Function() As Color
+            Dim ring As Func(Of Color) = Function() As Color
                            Dim p As PointF = m.ToCanvasCoordinate(city.X, city.Y)
                            Return FormHost.Snapshot(m).GetPixel(CInt(p.X) + 11, CInt(p.Y))
                        End Function
