@@ -103,11 +103,14 @@ Public Class Layer
         Next
         mExtent = New RectangleR(e.MinX, e.MinY, e.MaxX, e.MaxY)
         ' A new layer shows its selection in yellow, in a symbol of its shape kind.
-        Select Case mGeometries(0).Dimension
-            Case NetTopologySuite.Geometries.Dimension.Surface : mSelectSymbols.Add(New AreaSymbol(New Pen(Color.Black, 1), New SolidBrush(Color.Yellow)))
-            Case NetTopologySuite.Geometries.Dimension.Curve : mSelectSymbols.Add(New LineSymbol(New Pen(Color.Yellow, 5)))
-            Case Else : mSelectSymbols.Add(New PointSymbol(PointStyleEnum.Circle, New Pen(Color.Black, 1), New SolidBrush(Color.Yellow), 11))
-        End Select
+        Dim kind As BaseShape = GetShape(1)
+        If TypeOf kind Is BaseAreaShape Then
+            mSelectSymbols.Add(New AreaSymbol(New Pen(Color.Black, 1), New SolidBrush(Color.Yellow)))
+        ElseIf TypeOf kind Is BaseLineShape Then
+            mSelectSymbols.Add(New LineSymbol(New Pen(Color.Yellow, 5)))
+        Else
+            mSelectSymbols.Add(New PointSymbol(PointStyleEnum.Circle, New Pen(Color.Black, 1), New SolidBrush(Color.Yellow), 11))
+        End If
     End Sub
 
     Public ReadOnly Property ShapeName() As String

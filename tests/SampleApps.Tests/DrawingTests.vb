@@ -234,20 +234,30 @@ Public Class DrawingTests
         End Using
     End Sub
 
+    ''' <summary>Clicks Print as many times as asked; each preview is snapshotted, then closed.</summary>
+    Private Shared Function Previews(ByVal form As Form, ByVal prints As Integer) As List(Of Bitmap)
+        Dim shots As New List(Of Bitmap)
+        Dim closer As New Timer With {.Interval = 300}
+        AddHandler closer.Tick, Sub()
+                                    For Each f As PrintPreviewDialog In Application.OpenForms.OfType(Of PrintPreviewDialog)().ToList()
+                                        shots.Add(FormHost.Snapshot(f.PrintPreviewControl))
+                                        f.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        For i As Integer = 1 To prints
+            FormHost.ClickButton(CType(form.Controls.Find("ToolBar1", True)(0), ToolBar), "Print")
+        Next
+        closer.Stop()
+        Return shots
+    End Function
+
     <Theory>
     <InlineData("ImageApp")>
     <InlineData("StreetMapApp")>
     Sub PrintPreviewsOneLandscapePageWithTheMap(ByVal name As String)
         Using form As Form = FormHost.Open(name)
-            Dim closer As New Timer With {.Interval = 300}
-            AddHandler closer.Tick, Sub()
-                                        For Each f As Form In Application.OpenForms.OfType(Of PrintPreviewDialog)().ToList()
-                                            f.Close()
-                                        Next
-                                    End Sub
-            closer.Start()
-            FormHost.ClickButton(CType(form.Controls.Find("ToolBar1", True)(0), ToolBar), "Print")
-            closer.Stop()
+            Previews(form, 1)
             Dim document As Printing.PrintDocument = Map(form).PrintDocument
             Assert.True(document.DefaultPageSettings.Landscape)
             Dim preview As New Printing.PreviewPrintController()
@@ -263,19 +273,7 @@ Public Class DrawingTests
     <Fact>
     Sub SecondPrintPreviewAlsoShowsTheMap()
         Using form As SampleApps.StreetMapApp = FormHost.Open(Of SampleApps.StreetMapApp)()
-            Dim shots As New List(Of Bitmap)
-            Dim closer As New Timer With {.Interval = 300}
-            AddHandler closer.Tick, Sub()
-                                        For Each f As PrintPreviewDialog In Application.OpenForms.OfType(Of PrintPreviewDialog)().ToList()
-                                            shots.Add(FormHost.Snapshot(f.PrintPreviewControl))
-                                            f.Close()
-                                        Next
-                                    End Sub
-            closer.Start()
-            FormHost.ClickButton(form.ToolBar1, "Print")
-            FormHost.ClickButton(form.ToolBar1, "Print")
-            closer.Stop()
-            Dim shot As Bitmap = shots(1), background As Color = shot.GetPixel(0, 0)
+            Dim shot As Bitmap = Previews(form, 2)(1), background As Color = shot.GetPixel(0, 0)
             Dim mapPixels As Integer = (From x As Integer In Enumerable.Range(0, shot.Width) From y As Integer In Enumerable.Range(0, shot.Height) Let c As Color = shot.GetPixel(x, y)
                                         Where c.ToArgb() <> background.ToArgb() AndAlso c.ToArgb() <> Color.White.ToArgb()).Count()
             Assert.True(mapPixels > 500, mapPixels.ToString())
