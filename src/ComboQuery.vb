@@ -18,7 +18,7 @@ Public Class ComboQuery
         ' replaces the designer text in txtSQL before any shape is drawn.
         cmbQuery.SelectedIndex = 0
         'Map Unit
-        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.FeetUS
+        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
         'Layers
         Dim County As New MapSuite.Layer("..\sampledata\usa\texas\texascounties.shp")
         Dim t2 As New MapSuite.Threshold(100000, 0)
@@ -171,6 +171,7 @@ Public Class ComboQuery
                 Map1.Mode = MapSuite.WinformsLite.ModeType.Point
             Case "MultiPoint" 'MultiPoint
                 e.Button.Pushed = True
+                Map1.Mode = MapSuite.WinformsLite.ModeType.Point
             Case "Line" 'Line
                 e.Button.Pushed = True
                 Map1.Mode = MapSuite.WinformsLite.ModeType.Line

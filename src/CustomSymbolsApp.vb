@@ -21,7 +21,7 @@ Public Class CustomSymbolsApp
 
     Private Sub CustomSymbolsApp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This replaces the designer's Meters before any layer is added.
-        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Miles
+        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
 
         Dim Layer1 As New MapSuite.Layer("..\sampledata\mexico\mexico.shp")
         Dim Layer2 As New MapSuite.Layer("..\sampledata\mexico\cities.shp")

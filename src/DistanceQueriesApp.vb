@@ -88,13 +88,13 @@ Public Class DistanceQueriesApp
 			LayerIndex = 2
 		End If
 		' CheckedChanged can fire before any layer is loaded, so the query is skipped while the
-		' map has no layers.
-		If Map1.Layers.Count > 0 Then
+		' map has no layers, and while the distance box holds no number.
+		If Map1.Layers.Count > 0 AndAlso IsNumeric(txtBoxDistance.Text) Then
 			' The index relies on the load order in DistanceQueriesApp_Load: tracts 0, roads 1,
 			' schools 2. If no radio button is checked, it stays 0.
 			Dim l As Layer = Map1.Layers(LayerIndex)
 			' Casting SelectedIndex to MapLengthUnits means the combo items must keep the same
-			' order as that enum. CDbl throws if the distance text is not a number.
+			' order as that enum.
 			Dim queryResults As Integer() = l.QueryByDistance(mDistanceBaseShape, CDbl(txtBoxDistance.Text), CType(ComboBoxUnits.SelectedIndex, MapSuite.Geometry.MapLengthUnits))
 
 			l.Selects(queryResults)
@@ -171,6 +171,7 @@ Public Class DistanceQueriesApp
 				Map1.Mode = MapSuite.WinformsLite.ModeType.TrackPoint
 			Case "MultiPoint"
 				e.Button.Pushed = True
+				Map1.Mode = MapSuite.WinformsLite.ModeType.TrackPoint
 			Case "Line"
 				e.Button.Pushed = True
 				Map1.Mode = MapSuite.WinformsLite.ModeType.TrackLine

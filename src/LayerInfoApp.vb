@@ -24,8 +24,8 @@ Public Class LayerInfoApp
 	End Sub
 
     Private Sub LayerInfoApp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        'set the map unit to Texas foot
-        Map1.MapUnit = Geometry.MapLengthUnits.SurveyUSFoot
+        'set the map unit to the decimal degrees of the counties shapefile
+        Map1.MapUnit = Geometry.MapLengthUnits.DecimalDegrees
 
         'add layer of texas counties
         Dim lyrTexasCounty As New Layer("..\sampledata\usa\texas\texascounties.shp")

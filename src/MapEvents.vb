@@ -10,8 +10,8 @@ Public Class MapEvents
 
     Private Sub MapEvents_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' This overrides the DecimalDegrees unit set in the designer.
-        Map1.MapUnit = MapLengthUnits.Feet
+        ' The shapefiles are in decimal degrees, the unit the designer also sets.
+        Map1.MapUnit = MapLengthUnits.DecimalDegrees
 
         PrepareLayer(New Layer("..\sampledata\mexico\states.shp"))
         PrepareLayer(New Layer("..\sampledata\mexico\roads.shp"))

@@ -16,7 +16,7 @@ Public Class SQLApp
         ' Setting the index raises SelectedIndexChanged, which loads the first preset query into
         ' txtSQL.
         cmbQuery.SelectedIndex = 0
-        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Meter
+        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
 
         Dim layer As New MapSuite.Layer("..\sampledata\usa\texas\texascounties.shp")
         Dim threshold As New MapSuite.Threshold(100000, 0)

@@ -17,7 +17,7 @@ Public Class SelectedInfoApp
 	End Sub
 
 	Sub SelectedInfo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-		Map1.MapUnit = MapLengthUnits.USSurveyFoot
+		Map1.MapUnit = MapLengthUnits.DecimalDegrees
 		Dim layer As New Layer("..\sampledata\usa\texas\texascounties.shp")
 		Dim th As New Threshold(100000, 0)
 		th.SymbolRenderers.Add(New SymbolRenderer(New AreaSymbol(New Pen(Color.Black, 1), New SolidBrush(Color.LightYellow))))
@@ -129,6 +129,7 @@ Public Class SelectedInfoApp
 				Map1.Mode = ModeType.TrackPoint
 			Case "MultiPoint"
 				e.Button.Pushed = True
+				Map1.Mode = ModeType.TrackPoint
 			Case "Line"
 				e.Button.Pushed = True
 				Map1.Mode = ModeType.TrackLine

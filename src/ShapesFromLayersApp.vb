@@ -256,6 +256,7 @@ Public Class ShapesFromLayersApp
                 Map1.Mode = MapSuite.WinformsLite.ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = MapSuite.WinformsLite.ModeType.TrackPoint
             Case "Line"
                 e.Button.Pushed = True
                 Map1.Mode = MapSuite.WinformsLite.ModeType.TrackLine

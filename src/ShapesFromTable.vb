@@ -24,7 +24,7 @@ Public Class ShapesFromTable
     Private Sub ShapesFromTable_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim bbox As New RectangleR
         ' This overrides the Meter unit set in the designer.
-        Map1.MapUnit = MapLengthUnits.FeetUS
+        Map1.MapUnit = MapLengthUnits.DecimalDegrees
         mLayer = New MapSuite.Layer("..\sampledata\usa\texas\texascounties.shp")
         Map1.CurrentExtent = mLayer.Extent
         ' Rows are sorted by name, so a grid row index is not a record ID; the ID is read from the
@@ -39,6 +39,7 @@ Public Class ShapesFromTable
         ' adding columns after them would break both lookups.
         selectedFIDs(0) = CInt(DataGrid1(DataGrid1.CurrentRowIndex, (CType(DataGrid1.DataSource, DataTable).Columns.Count - 2)))
         mLayer.Selects(selectedFIDs)
+        Me.Map1.MapShapes.Clear()
         Me.Map1.MapShapes.Add(New AreaMapShape(CType(DataGrid1(DataGrid1.CurrentRowIndex, CType(DataGrid1.DataSource, DataTable).Columns.Count - 1), MapSuite.Geometry.BaseAreaShape)))
 
         Map1.Refresh()

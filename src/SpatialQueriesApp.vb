@@ -22,8 +22,8 @@ Public Class SpatialQueriesApp
     Private mQueryBaseShape As BaseShape
 
     Private Sub SpatialQueriesApp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' This replaces the DecimalDegrees unit set in the designer.
-        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.SurveyFeet
+        ' The shapefiles are in decimal degrees, the unit the designer also sets.
+        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
         PrepareLayer(New Layer("..\sampledata\usa\texas\texascounties.shp"))
         PrepareLayer(New Layer("..\sampledata\usa\texas\texasroads.shp"))
         PrepareLayer(New Layer("..\sampledata\usa\texas\texascities.shp"))
@@ -174,6 +174,7 @@ Public Class SpatialQueriesApp
                 Map1.Mode = ModeType.Point
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = ModeType.Point
             Case "Line"
                 e.Button.Pushed = True
                 Map1.Mode = ModeType.Line

@@ -166,6 +166,26 @@ Public Class DrawingTests
         End Using
     End Sub
 
+    ''' <summary>Zoomed out past its layers' upper threshold, read from the map's degrees, the map draws nothing.</summary>
+    <Theory>
+    <InlineData("CustomSymbolsApp", 10000.0)>
+    <InlineData("LayerInfoApp", 4000.0)>
+    <InlineData("SQLApp", 100000 / 111.31949)>
+    Sub NothingDrawsPastTheUpperThreshold(ByVal name As String, ByVal degrees As Double)
+        Using form As Form = FormHost.Open(name)
+            Dim m As MapLite = Map(form)
+            Dim bar As ToolBar = CType(form.Controls.Find("ToolBar1", True)(0), ToolBar)
+            While m.CurrentExtent.MaxX - m.CurrentExtent.MinX < degrees
+                FormHost.ClickButton(bar, "ZO")
+            End While
+            Using shot As Bitmap = FormHost.Snapshot(m)
+                Dim x0 As Integer = m.Width \ 2 - 100, y0 As Integer = m.Height \ 2 - 100
+                Dim background As Integer = shot.GetPixel(x0, y0).ToArgb()
+                Assert.All((From x As Integer In Enumerable.Range(x0, 200) From y As Integer In Enumerable.Range(y0, 200) Select shot.GetPixel(x, y).ToArgb()), Sub(c As Integer) Assert.Equal(background, c))
+            End Using
+        End Using
+    End Sub
+
     <Fact>
     Sub MapEventsPaintsEachSketchAtItsDepth()
         Using form As SampleApps.MapEvents = FormHost.Open(Of SampleApps.MapEvents)()

@@ -200,9 +200,12 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Sub DistanceQueriesAppLayerChangeBeforeAnyShapeSelectsNothing()
+    Sub DistanceQueriesAppLayerChangeBeforeAnyShapeOrShapeWithNoDistanceSelectsNothing()
         Using form As SampleApps.DistanceQueriesApp = FormHost.Open(Of SampleApps.DistanceQueriesApp)()
             form.RadioButtonHighways.Checked = True
+            Assert.All(form.Map1.Layers, Sub(l) Assert.Empty(l.GetSelected()))
+            form.txtBoxDistance.Text = ""
+            Finish(form, form.Map1.Layers(1).GetShape(1))
             Assert.All(form.Map1.Layers, Sub(l) Assert.Empty(l.GetSelected()))
         End Using
     End Sub
@@ -279,6 +282,10 @@ Public Class QueryTests
             Dim shape As Polygon = CType(CType(form.Map1.MapShapes(0), MapSuite.AreaMapShape).Shape, Polygon)
             Assert.Equal(grid.Rows(names.IndexOf("King"))("RecordNumber"), 101)
             Assert.Equal(-106.6 + (100 Mod 16) * 13.1 / 16, shape.Envelope.ToRectangleR().MinX, 6)
+            ' Another row's county takes the place of the first.
+            form.DataGrid1.CurrentCell = New DataGridCell(names.IndexOf("King") - 1, 0)
+            Assert.Equal(1, form.Map1.MapShapes.Count)
+            Assert.Same(grid.Rows(names.IndexOf("King") - 1)("Shape"), CType(form.Map1.MapShapes(0), MapSuite.AreaMapShape).Shape)
         End Using
     End Sub
 End Class

@@ -98,21 +98,30 @@ Public Class TrackingTests
         End Using
     End Sub
 
-    ''' <summary>ShapesFromLayersApp's map is in degrees, so its measures read true miles.</summary>
-    <Fact>
-    Sub MeasuresWhileDrawingAreInSquareMilesAndMiles()
-        Using form As SampleApps.ShapesFromLayersApp = FormHost.Open(Of SampleApps.ShapesFromLayersApp)()
-            Dim m As MapLite = form.Map1
-            FormHost.ClickButton(form.ToolBar1, "Rectangle")
+    ''' <summary>These forms' maps are in degrees, so their measures read true miles.</summary>
+    <Theory>
+    <InlineData("ShapesFromLayersApp")>
+    <InlineData("SpatialQueriesApp")>
+    <InlineData("ComboQuery")>
+    <InlineData("SelectedInfoApp")>
+    <InlineData("MapEvents")>
+    Sub MeasuresWhileDrawingAreInSquareMilesAndMiles(ByVal name As String)
+        Using form As Form = FormHost.Open(name)
+            Dim m As MapLite = form.Controls.Find("Map1", True).OfType(Of MapLite)().Single()
+            Dim bar As ToolBar = CType(form.Controls.Find("ToolBar1", True)(0), ToolBar)
+            Dim panel As StatusBarPanel = CType(form.Controls.Find("StatusBar1", True)(0), StatusBar).Panels(3)
+            FormHost.ClickButton(bar, "Rectangle")
             Dim a As PointR = World(m, 100, 60), b As PointR = World(m, 300, 200)
             FormHost.Mouse(m, "Down", 100, 60)
             FormHost.Mouse(m, "Move", 300, 200)
             Dim area As Double = (b.X - a.X) * (a.Y - b.Y) * MilesPerDegree ^ 2
-            Assert.Equal("Area: " & FormatNumber(area, 2) & " sqrmi", form.StatusBar1.Panels(3).Text)
+            Assert.Equal("Area: " & FormatNumber(area, 2) & " sqrmi", panel.Text)
             FormHost.Mouse(m, "Up", 300, 200)
             Assert.Equal(0, m.TrackRectangle.Area())
+            ' MapEvents has no line tool.
+            If name = "MapEvents" Then Return
 
-            FormHost.ClickButton(form.ToolBar1, "Line")
+            FormHost.ClickButton(bar, "Line")
             Dim c As PointR = World(m, 300, 100)
             For Each p As Point In {New Point(100, 60), New Point(300, 200)}
                 FormHost.Mouse(m, "Down", p.X, p.Y)
@@ -120,7 +129,7 @@ Public Class TrackingTests
             Next
             FormHost.Mouse(m, "Move", 300, 100)
             Dim first As Double = Math.Sqrt((b.X - a.X) ^ 2 + (b.Y - a.Y) ^ 2) * MilesPerDegree, last As Double = (c.Y - b.Y) * MilesPerDegree
-            Assert.Equal("Total Length: " & FormatNumber(first + last, 2) & " mi   Segment Length: " & FormatNumber(last, 2) & " mi", form.StatusBar1.Panels(3).Text)
+            Assert.Equal("Total Length: " & FormatNumber(first + last, 2) & " mi   Segment Length: " & FormatNumber(last, 2) & " mi", panel.Text)
         End Using
     End Sub
 
