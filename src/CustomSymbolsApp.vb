@@ -73,6 +73,7 @@ Public Class CustomSymbolsApp
             pgBrush.SurroundColors = colors
             g.FillPolygon(pgBrush, pointArray)
             pgBrush.Dispose()
+            mygraphicspath.Dispose()
         Next
 
     End Sub
@@ -93,6 +94,8 @@ Public Class CustomSymbolsApp
         Dim linGrBrush As New System.Drawing.Drawing2D.LinearGradientBrush(rectF1, Color.Red, Color.Green, 0, False)
         g.DrawString(Text, font1, linGrBrush, rectF1, myStringFormat)
         linGrBrush.Dispose()
+        font1.Dispose()
+        myStringFormat.Dispose()
 
     End Sub
     Private Sub mCustomPointSymbol_CustomDraw(ByVal g As System.Drawing.Graphics, ByVal PointF As System.Drawing.PointF, ByVal PointSymbol As MapSuite.PointSymbol) Handles mCustomPointSymbol.CustomDraw
@@ -116,6 +119,7 @@ Public Class CustomSymbolsApp
 
         g.FillEllipse(pthGrBrush, rectF1)
         pthGrBrush.Dispose()
+        path.Dispose()
     End Sub
 
     Private Sub Map1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Map1.MouseMove

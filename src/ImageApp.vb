@@ -114,6 +114,7 @@ Public Class ImageApp
                 Map1.PrintDocument.DefaultPageSettings.Landscape = True
                 preview.Document = Map1.PrintDocument
                 preview.ShowDialog()
+                preview.Dispose()
         End Select
         ' Only the clicked button keeps its pushed state, so ZIT and PAN are mutually exclusive.
         ' Clicking a one-shot button also releases them, but Map1.Mode stays as last set.

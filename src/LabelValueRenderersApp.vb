@@ -179,6 +179,7 @@ Partial Public Class LabelValueRenderersApp
 
         g.FillEllipse(pgb, r)
         pgb.Dispose()
+        gp.Dispose()
     End Sub
 
     Private Sub Map1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Map1.MouseMove

@@ -123,6 +123,8 @@ Public Class MapEvents
         ElseIf (Layer.ShapeName = "roads") Then
             Map1.DrawShape(mStraightRectangle, symbol, G)
         End If
+        symbol.Pen.Dispose()
+        symbol.Brush.Dispose()
 
     End Sub
 
@@ -133,6 +135,8 @@ Public Class MapEvents
         Dim symbol As AreaSymbol = New AreaSymbol(New Pen(Color.FromArgb(0, 0, 0, 0)), New SolidBrush(Color.White))
 
         Map1.DrawShape(mEllipse, symbol, G)
+        symbol.Pen.Dispose()
+        symbol.Brush.Dispose()
     End Sub
 
     Private Sub Map1_FinishedTrackShape(ByVal Shape As MapSuite.Geometry.BaseShape) Handles Map1.FinishedTrackShape

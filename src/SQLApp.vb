@@ -42,13 +42,15 @@ Public Class SQLApp
     Private Sub cmdExecute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExecute.Click
 
         Me.Cursor = Cursors.WaitCursor
+        Try
+            ' The query runs twice: once to fill the grid, once to select the matching features.
+            DataGrid1.DataSource = Map1.Layers(0).DataQuery(txtSQL.Text, False)
+            Map1.Layers(0).Selects(Map1.Layers(0).DataQuery(txtSQL.Text))
 
-        ' The query runs twice: once to fill the grid, once to select the matching features.
-        DataGrid1.DataSource = Map1.Layers(0).DataQuery(txtSQL.Text, False)
-        Map1.Layers(0).Selects(Map1.Layers(0).DataQuery(txtSQL.Text))
-
-        Map1.Refresh()
-        Me.Cursor = Cursors.Default
+            Map1.Refresh()
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
 
         ' Runs after Refresh so the copied image includes the new highlight.
         Map1.CopyToClipboard()

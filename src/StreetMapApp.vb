@@ -138,13 +138,13 @@ Public Class StreetMapApp
                 Dim FowType_cfcc_InterstateHighways As New MapSuite.SymbolValueCollection
                 Dim ih35 As New Pen(Color.Black, 10)
                 ih35.EndCap = LineCap.Round
-                ih35.EndCap = LineCap.Round
+                ih35.StartCap = LineCap.Round
                 FowType_cfcc_InterstateHighways.Add(New MapSuite.SymbolValueRenderer.Value( _
                 "A11", _
                 New LineSymbol(ih35)))
                 Dim UsHighWays As New Pen(Color.Black, 6)
-                ih35.EndCap = LineCap.Round
-                ih35.EndCap = LineCap.Round
+                UsHighWays.EndCap = LineCap.Round
+                UsHighWays.StartCap = LineCap.Round
                 FowType_cfcc_InterstateHighways.Add(New MapSuite.SymbolValueRenderer.Value( _
                 "A25", _
                 New LineSymbol(UsHighWays)))
@@ -261,8 +261,8 @@ Public Class StreetMapApp
                 StreetOutBorder2.EndCap = LineCap.Round
                 StreetOutBorder2.StartCap = LineCap.Round
                 Dim StreetBorder3 As New Pen(Color.LightPink, 3)
-                StreetOutBorder2.EndCap = LineCap.Round
-                StreetOutBorder2.StartCap = LineCap.Round
+                StreetBorder3.EndCap = LineCap.Round
+                StreetBorder3.StartCap = LineCap.Round
                 FowType_cfcc_Streets_Circles3.Add(New MapSuite.SymbolValueRenderer.Value( _
                     "A35", _
                     New LineSymbol(StreetOutBorder2)))
@@ -402,7 +402,6 @@ Public Class StreetMapApp
                 Dim austinPointsSymbolRenderer As New SymbolValueRenderer("type", PointTypeSymbols)
 
                 austinPointsUpperthreshold.SymbolRenderers.Add(austinPointsSymbolRenderer)
-                Layer.Thresholds.Add(austinPointsUpperthreshold)
                 ' The -16 in Y lifts the name above the point image. The upper band shows this
                 ' single black label.
                 Dim austinPointsLabelRenderer As New LabelRenderer("Name", New TextSymbol( _
@@ -434,7 +433,6 @@ Public Class StreetMapApp
                 'Adding them to the layer
                 Layer.Thresholds.Add(austinPointsUpperthreshold)
                 Layer.Thresholds.Add(austinPointsLowerthreshold)
-                Layer.Thresholds.Add(austinPointsUpperthreshold)
         End Select
         Map1.Layers.Add(Layer)
     End Sub
@@ -532,6 +530,7 @@ Public Class StreetMapApp
                 Me.Map1.PrintDocument.DefaultPageSettings.Landscape = True
                 PrintPreview.Document = Me.Map1.PrintDocument
                 PrintPreview.ShowDialog()
+                PrintPreview.Dispose()
         End Select
 
         ' Releases every other button, so at most the clicked button appears pushed.
