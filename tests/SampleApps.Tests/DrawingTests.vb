@@ -3,10 +3,6 @@ Imports MapSuite.WinformsLite
 
 ''' <summary>The drawing, navigation, legend and print jobs, through the forms.</summary>
 Public Class DrawingTests
-    Private Shared Function Map(ByVal form As Form) As MapLite
-        Return form.Controls.Find("Map1", True).OfType(Of MapLite)().Single()
-    End Function
-
     ''' <summary>The colour the map shows at a world point.</summary>
     Private Shared Function ColorAt(ByVal map As MapLite, ByVal x As Double, ByVal y As Double) As Color
         Dim p As PointF = map.ToCanvasCoordinate(x, y)
@@ -130,8 +126,8 @@ Public Class DrawingTests
     <InlineData("ValueRenderersApp")>
     Sub ToolbarNavigatesAndStatusBarReadsThePointer(ByVal name As String)
         Using form As Form = FormHost.Open(name)
-            Dim m As MapLite = Map(form)
-            Dim bar As ToolBar = CType(form.Controls.Find("ToolBar1", True)(0), ToolBar)
+            Dim m As MapLite = FormHost.Find(Of MapLite)(form, "Map1")
+            Dim bar As ToolBar = FormHost.Find(Of ToolBar)(form, "ToolBar1")
             Dim start As RectangleR = m.CurrentExtent
             Dim w As Double = start.MaxX - start.MinX, h As Double = start.MaxY - start.MinY
             Dim check As Action(Of Double, Double, Double) = Sub(width As Double, dx As Double, dy As Double)
@@ -159,7 +155,7 @@ Public Class DrawingTests
 
             FormHost.Mouse(m, "Move", 30, 40)
             Dim p As PointR = m.ToWorldCoordinate(30, 40)
-            Dim status As StatusBar = CType(form.Controls.Find("StatusBar1", True)(0), StatusBar)
+            Dim status As StatusBar = FormHost.Find(Of StatusBar)(form, "StatusBar1")
             Assert.Equal(DecimalDegrees.DecimalDegreesToDMS(p), status.Panels(0).Text)
             Assert.Equal("X: " & p.X & "  Y: " & p.Y, status.Panels(1).Text)
             Assert.Equal("X: 30  Y: 40", status.Panels(2).Text)
@@ -173,8 +169,8 @@ Public Class DrawingTests
     <InlineData("SQLApp", 100000 / 111.31949)>
     Sub NothingDrawsPastTheUpperThreshold(ByVal name As String, ByVal degrees As Double)
         Using form As Form = FormHost.Open(name)
-            Dim m As MapLite = Map(form)
-            Dim bar As ToolBar = CType(form.Controls.Find("ToolBar1", True)(0), ToolBar)
+            Dim m As MapLite = FormHost.Find(Of MapLite)(form, "Map1")
+            Dim bar As ToolBar = FormHost.Find(Of ToolBar)(form, "ToolBar1")
             While m.CurrentExtent.MaxX - m.CurrentExtent.MinX < degrees
                 FormHost.ClickButton(bar, "ZO")
             End While
@@ -266,7 +262,7 @@ Public Class DrawingTests
                                 End Sub
         closer.Start()
         For i As Integer = 1 To prints
-            FormHost.ClickButton(CType(form.Controls.Find("ToolBar1", True)(0), ToolBar), "Print")
+            FormHost.ClickButton(FormHost.Find(Of ToolBar)(form, "ToolBar1"), "Print")
         Next
         closer.Stop()
         Return shots
@@ -278,7 +274,7 @@ Public Class DrawingTests
     Sub PrintPreviewsOneLandscapePageWithTheMap(ByVal name As String)
         Using form As Form = FormHost.Open(name)
             Previews(form, 1)
-            Dim document As Printing.PrintDocument = Map(form).PrintDocument
+            Dim document As Printing.PrintDocument = FormHost.Find(Of MapLite)(form, "Map1").PrintDocument
             Assert.True(document.DefaultPageSettings.Landscape)
             Dim preview As New Printing.PreviewPrintController()
             document.PrintController = preview
@@ -320,8 +316,8 @@ Public Class DrawingTests
     <Fact>
     Sub ScaleBarShowsARoundLengthAtTheMapsScale()
         Using form As Form = FormHost.Open("DistanceQueriesApp")
-            Dim m As MapLite = Map(form)
-            Dim bar As ScaleBar = form.Controls.Find("ScaleBar1", True).OfType(Of ScaleBar)().Single()
+            Dim m As MapLite = FormHost.Find(Of MapLite)(form, "Map1")
+            Dim bar As ScaleBar = FormHost.Find(Of ScaleBar)(form, "ScaleBar1")
             Dim e As RectangleR = m.CurrentExtent
             Dim metres As Double = Math.Max((e.MaxX - e.MinX) / m.Width, (e.MaxY - e.MinY) / m.Height) * 111319.49
             Using shot As Bitmap = FormHost.Snapshot(bar)

@@ -21,6 +21,11 @@ Module FormHost
         Return CType(Open(GetType(T).Name), T)
     End Function
 
+    ''' <summary>The form's control that the designer gives this name, such as Map1 or ToolBar1.</summary>
+    Function Find(Of T As Control)(ByVal form As Form, ByVal name As String) As T
+        Return form.Controls.Find(name, True).OfType(Of T)().Single()
+    End Function
+
     ''' <summary>Clicks the toolbar button with this text, raising the toolbar's ButtonClick.</summary>
     Sub ClickButton(ByVal toolBar As ToolBar, ByVal text As String)
         Dim button As ToolBarButton = toolBar.Buttons.Cast(Of ToolBarButton)().First(Function(b) b.Text = text)

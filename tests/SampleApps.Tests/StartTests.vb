@@ -16,7 +16,7 @@ Public Class StartTests
     <InlineData("ValueRenderersApp", "utahstate utahhydropoly utahhydroline utahurban")>
     Sub EachFormOpensWithTheLayersItsLoadAdds(ByVal name As String, ByVal layers As String)
         Using form As Form = FormHost.Open(name)
-            Dim map As MapSuite.WinformsLite.MapLite = form.Controls.Find("Map1", True).OfType(Of MapSuite.WinformsLite.MapLite)().Single()
+            Dim map As MapSuite.WinformsLite.MapLite = FormHost.Find(Of MapSuite.WinformsLite.MapLite)(form, "Map1")
             Assert.Equal(layers, String.Join(" ", map.Layers.Select(Function(l) l.ShapeName)))
         End Using
     End Sub

@@ -107,9 +107,9 @@ Public Class TrackingTests
     <InlineData("MapEvents")>
     Sub MeasuresWhileDrawingAreInSquareMilesAndMiles(ByVal name As String)
         Using form As Form = FormHost.Open(name)
-            Dim m As MapLite = form.Controls.Find("Map1", True).OfType(Of MapLite)().Single()
-            Dim bar As ToolBar = CType(form.Controls.Find("ToolBar1", True)(0), ToolBar)
-            Dim panel As StatusBarPanel = CType(form.Controls.Find("StatusBar1", True)(0), StatusBar).Panels(3)
+            Dim m As MapLite = FormHost.Find(Of MapLite)(form, "Map1")
+            Dim bar As ToolBar = FormHost.Find(Of ToolBar)(form, "ToolBar1")
+            Dim panel As StatusBarPanel = FormHost.Find(Of StatusBar)(form, "StatusBar1").Panels(3)
             FormHost.ClickButton(bar, "Rectangle")
             Dim a As PointR = World(m, 100, 60), b As PointR = World(m, 300, 200)
             FormHost.Mouse(m, "Down", 100, 60)
