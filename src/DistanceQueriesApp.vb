@@ -23,9 +23,8 @@ Public Class DistanceQueriesApp
 	End Sub
 
 	Private Sub DistanceQueriesApp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-		' Index 4 is the " miles" entry. DistanceQuery casts this index straight to
-		' MapLengthUnits.
-		ComboBoxUnits.SelectedIndex = 4
+		' DistanceQuery casts this index straight to MapLengthUnits, so this picks " miles".
+		ComboBoxUnits.SelectedIndex = MapLengthUnits.Miles
 		Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
 
 		'Layer Setting

@@ -22,7 +22,7 @@ Public Class MapEvents
 
     Private Sub PrepareLayer(ByVal Layer As Layer)
         ' The thresholds below, 10000 and 0, are measured in this unit, not in Map1.MapUnit.
-        Layer.ThresholdExtentsUnit = CType(4, MapLengthUnits)
+        Layer.ThresholdExtentsUnit = MapLengthUnits.Miles
         Dim lTh As Threshold, lS As SymbolRenderer
         ' Option Compare Text makes these matches ignore case. A layer with any other name gets no
         ' threshold but is still added.

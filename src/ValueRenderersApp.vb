@@ -19,7 +19,7 @@ Public Class ValueRenderersApp
     End Sub
 
     Private Sub PrepareLayer(ByVal Layer As MapSuite.Layer)
-        Layer.ThresholdExtentsUnit = CType(4, MapSuite.Geometry.MapLengthUnits)
+        Layer.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Miles
         ' Option Compare Text makes this match ignore case. A shape name that matches no case gets
         ' no threshold, but the layer is still added below.
         Select Case Layer.ShapeName
