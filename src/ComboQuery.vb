@@ -100,7 +100,7 @@ Public Class ComboQuery
         Map1.Layers(0).Selects(RecordIndex)
         ' Panel 3 is StatusBarPanelInfo. The count is read back from the layer's selection, not
         ' from RecordIndex.
-        StatusBar1.Panels.Item(3).Text = CStr(Map1.Layers(0).GetSelected.Length) & " " & Map1.Layers(0).ShapeName & "(s) selected."
+        StatusBar1.Panels.Item(3).Text = Map1.Layers(0).GetSelected.Length & " " & Map1.Layers(0).ShapeName & "(s) selected."
         Map1.Refresh()
         ' The grid shows the attribute rows of the selected records.
         DataGrid1.DataSource = Map1.Layers(0).DataQuery(Map1.Layers(0).GetSelected, False)

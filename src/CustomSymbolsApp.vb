@@ -79,13 +79,12 @@ Public Class CustomSymbolsApp
     End Sub
     Private Sub mCustomTextSymbol_CustomDraw(ByVal g As System.Drawing.Graphics, ByVal PointFArray As System.Collections.ArrayList, ByVal X As Single, ByVal Y As Single, ByVal TextSymbol As MapSuite.TextSymbol, ByVal Text As String) Handles mCustomTextSymbol.CustomDraw
 
-        Dim mySize As New SizeF
         Dim myStringFormat As New System.Drawing.StringFormat()
         myStringFormat.Alignment = System.Drawing.StringAlignment.Far
         myStringFormat.LineAlignment = System.Drawing.StringAlignment.Far
 
         Dim font1 As New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Bold)
-        mySize = g.MeasureString(Text, font1)
+        Dim mySize As SizeF = g.MeasureString(Text, font1)
 
         ' The box is exactly the measured text size, lifted 22 pixels so the label sits above the
         ' point, e.g. Y = 100 gives a top of 78.
@@ -105,8 +104,7 @@ Public Class CustomSymbolsApp
         ' A 20 by 20 square centred on the point, e.g. (50.6, 30.2) rounds to a corner at (41,
         ' 20).
         Dim rect As New System.Drawing.Rectangle(CInt(PointF.X - 10), CInt(PointF.Y - 10), 20, 20)
-        Dim rectF1 As System.Drawing.Rectangle = rect
-        path.AddEllipse(rectF1)
+        path.AddEllipse(rect)
 
         pthGrBrush = New System.Drawing.Drawing2D.PathGradientBrush(path.PathPoints)
         ' A fully transparent surround makes the yellow centre fade out to nothing at the ellipse
@@ -117,7 +115,7 @@ Public Class CustomSymbolsApp
         ' A focus scale of 0.01 keeps the solid yellow core to a tiny spot before the fade begins.
         pthGrBrush.FocusScales = New System.Drawing.PointF(0.01!, 0.01!)
 
-        g.FillEllipse(pthGrBrush, rectF1)
+        g.FillEllipse(pthGrBrush, rect)
         pthGrBrush.Dispose()
         path.Dispose()
     End Sub

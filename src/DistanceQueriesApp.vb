@@ -131,8 +131,7 @@ Public Class DistanceQueriesApp
 
 	Private Sub Map1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Map1.MouseMove
 		Dim currentPosition As PointR = Map1.ToWorldCoordinate(e.X, e.Y)
-		Dim dmsCoordinate As String = DecimalDegrees.DecimalDegreesToDMS(currentPosition)
-		StatusBar1.Panels(0).Text = dmsCoordinate
+		StatusBar1.Panels(0).Text = DecimalDegrees.DecimalDegreesToDMS(currentPosition)
 		StatusBar1.Panels(1).Text = "X: " & currentPosition.X & "  Y: " & currentPosition.Y
 		StatusBar1.Panels(2).Text = "X: " & e.X & "  Y: " & e.Y
 	End Sub

@@ -77,11 +77,9 @@ Public Class ImageApp
     End Sub
 
     Private Sub ToolBar1_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
-        Dim btext As String
-        btext = e.Button.Text
         ' Cases match the designer's button Text, case-insensitively under Option Compare Text.
         ' Renaming a button's Text breaks its case.
-        Select Case btext
+        Select Case e.Button.Text
             Case "ZIT"
                 e.Button.Pushed = True
                 Map1.Mode = MapSuite.WinformsLite.ModeType.ZoomInTool

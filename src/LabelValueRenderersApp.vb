@@ -186,8 +186,8 @@ Partial Public Class LabelValueRenderersApp
         Dim w As PointR = Map1.ToWorldCoordinate(e.X, e.Y)
         ' Panel indexes follow the designer's AddRange order: DMS, decimal degrees, canvas pixels.
         StatusBar1.Panels(0).Text = DecimalDegrees.DecimalDegreesToDMS(w)
-        StatusBar1.Panels(1).Text = "X: " & CStr(w.X) & "  Y: " & CStr(w.Y)
-        StatusBar1.Panels(2).Text = "X: " & CStr(e.X) & "  Y: " & CStr(e.Y)
+        StatusBar1.Panels(1).Text = "X: " & w.X & "  Y: " & w.Y
+        StatusBar1.Panels(2).Text = "X: " & e.X & "  Y: " & e.Y
     End Sub
 
     Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick

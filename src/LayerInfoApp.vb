@@ -129,10 +129,9 @@ Public Class LayerInfoApp
     Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
         Dim Button As ToolBarButton
 
-        Dim bttn As String = e.Button.Text
         ' Cases match each button's Text and compare case-insensitively under Option Compare Text.
         ' Renaming a button's Text in the designer stops its case from running.
-        Select Case bttn
+        Select Case e.Button.Text
             Case "ZIT"
                 e.Button.Pushed = True
                 Map1.Mode = ModeType.RubberBandZoom

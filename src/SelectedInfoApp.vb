@@ -69,7 +69,7 @@ Public Class SelectedInfoApp
 		End If
 		' Panels(3) is StatusBarPanelInfo, from the AddRange order. TrackShapesDraw writes to the
 		' same panel, so the count stays only until the next shape is drawn.
-		StatusBar1.Panels(3).Text = CStr(Map1.Layers(0).GetSelected.GetLength(0)) & " " & Map1.Layers(0).ShapeName & "(s) selected."
+		StatusBar1.Panels(3).Text = Map1.Layers(0).GetSelected.GetLength(0) & " " & Map1.Layers(0).ShapeName & "(s) selected."
 		Map1.Refresh()
 		DataGrid1.DataSource = Map1.Layers(0).DataQuery(Map1.Layers(0).GetSelected(), False)
 	End Sub

@@ -22,7 +22,6 @@ Public Class ShapesFromTable
 
     Dim mLayer As MapSuite.Layer
     Private Sub ShapesFromTable_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim bbox As New RectangleR
         ' This overrides the Meter unit set in the designer.
         Map1.MapUnit = MapLengthUnits.DecimalDegrees
         mLayer = New MapSuite.Layer("..\sampledata\usa\texas\texascounties.shp")
@@ -49,13 +48,12 @@ Public Class ShapesFromTable
         ' This block of code uses the helper class in MapSuite to convert the location that the mouse is pointing to
         ' to the world coordinate that we are pointing to.  The MapLite class itself has no idea what world coordinates
         ' the mouse is pointing to. 
-        Dim canvasCoordinate As New PointR
-        canvasCoordinate = Map1.ToWorldCoordinate(e.X, e.Y)
+        Dim worldCoordinate As PointR = Map1.ToWorldCoordinate(e.X, e.Y)
 
         ' Here, we are using another helper class to change the format of the coordinate to DMS language
-        StatusBar1.Panels(0).Text = DecimalDegrees.DecimalDegreesToDMS(canvasCoordinate)
+        StatusBar1.Panels(0).Text = DecimalDegrees.DecimalDegreesToDMS(worldCoordinate)
         ' Panel indexes follow the designer order: 0 DMS, 1 decimal degrees, 2 canvas pixels.
-        StatusBar1.Panels(1).Text = "X: " & canvasCoordinate.X & "  Y: " & canvasCoordinate.Y
+        StatusBar1.Panels(1).Text = "X: " & worldCoordinate.X & "  Y: " & worldCoordinate.Y
         StatusBar1.Panels(2).Text = "X: " & e.X & "  Y: " & e.Y
     End Sub
 
@@ -71,39 +69,27 @@ Public Class ShapesFromTable
             Case "ZIT"
                 e.Button.Pushed = True
                 Map1.Mode = WinformsLite.ModeType.TrackZoomIn
-                Exit Select
             Case "ZI"
                 Map1.ZoomIn(40)
-                Exit Select
             Case "ZO"
                 Map1.ZoomOut(40)
-                Exit Select
             Case "FE"
                 Map1.CurrentExtent = mLayer.Extent
-                Exit Select
             Case "TE"
                 Map1.ToggleMapExtents()
-                Exit Select
             Case "PE"
                 Map1.GetPreviousExtent()
-                Exit Select
             Case "PAN"
                 e.Button.Pushed = True
                 Map1.Mode = WinformsLite.ModeType.PanState
-                Exit Select
             Case "P Left"
                 Map1.Pan(MapSuite.PanDirection.PanLeft, 20)
-                Exit Select
             Case "P Right"
                 Map1.Pan(MapSuite.PanDirection.PanRight, 20)
-                Exit Select
             Case "P Up"
                 Map1.Pan(MapSuite.PanDirection.PanUp, 20)
-                Exit Select
             Case "P Down"
                 Map1.Pan(MapSuite.PanDirection.PanDown, 20)
-                Exit Select
-
         End Select
 
         ' Only the clicked button stays pushed, so at most one of ZIT and PAN shows as active.

@@ -112,13 +112,13 @@ Public Class SpatialQueriesApp
         ' A Nothing shape matches no branch, so nothing is drawn before the first shape is
         ' tracked. Shape types outside these three branches are not drawn either.
         If TypeOf mQueryBaseShape Is PointShape Then
-            Map1.DrawShape(CType(mQueryBaseShape, BasePointShape), New PointSymbol(PointStyleEnum.Square, New Pen(Color.Black, 2), New SolidBrush(Color.Red), 12), g)
+            Map1.DrawShape(mQueryBaseShape, New PointSymbol(PointStyleEnum.Square, New Pen(Color.Black, 2), New SolidBrush(Color.Red), 12), g)
         ElseIf TypeOf mQueryBaseShape Is LineShape Then
-            Map1.DrawShape(CType(mQueryBaseShape, BaseLineShape), New LineSymbol(New Pen(Color.Red, 3)), g)
+            Map1.DrawShape(mQueryBaseShape, New LineSymbol(New Pen(Color.Red, 3)), g)
         ElseIf TypeOf mQueryBaseShape Is BaseAreaShape Then
             ' The fill has zero alpha, so only the red outline shows and the highlighted features
             ' beneath stay visible.
-            Map1.DrawShape(CType(mQueryBaseShape, BaseAreaShape), New AreaSymbol(New Pen(Color.Red, 3), New SolidBrush(Color.FromArgb(0, 0, 0, 0))), g)
+            Map1.DrawShape(mQueryBaseShape, New AreaSymbol(New Pen(Color.Red, 3), New SolidBrush(Color.FromArgb(0, 0, 0, 0))), g)
         End If
     End Sub
 
