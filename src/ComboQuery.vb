@@ -21,11 +21,11 @@ Public Class ComboQuery
         Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
         'Layers
         Dim County As New MapSuite.Layer("..\sampledata\usa\texas\texascounties.shp")
-        Dim t2 As New MapSuite.Threshold(100000, 0)
-        t2.SymbolRenderers.Add(New MapSuite.SymbolRenderer(New MapSuite.AreaSymbol(New Pen(Color.Black, 1), New SolidBrush(Color.LightYellow))))
+        Dim threshold As New MapSuite.Threshold(100000, 0)
+        threshold.SymbolRenderers.Add(New MapSuite.SymbolRenderer(New MapSuite.AreaSymbol(New Pen(Color.Black, 1), New SolidBrush(Color.LightYellow))))
         ' The threshold bounds are read in miles.
         County.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Mile
-        County.Thresholds.Add(t2)
+        County.Thresholds.Add(threshold)
         Map1.Layers.Add(County)
         'TrackShape
         Dim ts As New MapSuite.AreaSymbol(New Pen(Color.Red, 2), New SolidBrush(Color.FromArgb(0, 0, 0, 0)))

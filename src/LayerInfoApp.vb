@@ -72,7 +72,7 @@ Public Class LayerInfoApp
         Dim MaxX As Single
         Dim MaxY As Single
         Dim Count As Integer = 0
-        Dim X As Integer
+        Dim i As Integer
         Dim rectWidth As Single
         Dim rectHeight As Single
         For Each Points In PointFArray
@@ -83,26 +83,24 @@ Public Class LayerInfoApp
                 MinY = Points(Count).Y
                 MaxY = Points(Count).Y
             End If
-            For X = 0 To Points.GetLength(0) - 1
+            For i = 0 To Points.GetLength(0) - 1
                 ' Shifts each point 3 units up and left in place, so the fill below draws the
                 ' moved polygon.
-                Points(X).X = Points(X).X - 3
-                Points(X).Y = Points(X).Y - 3
-                ' After this loop MinX and MinY hold the largest shifted coordinates and MaxX and
-                ' MaxY the smallest, so the width and height below come out non-negative.
-                If Points(X).X > MinX Then MinX = Points(X).X
-                If Points(X).Y > MinY Then MinY = Points(X).Y
-                If Points(X).X < MaxX Then MaxX = Points(X).X
-                If Points(X).Y < MaxY Then MaxY = Points(X).Y
+                Points(i).X = Points(i).X - 3
+                Points(i).Y = Points(i).Y - 3
+                If Points(i).X > MaxX Then MaxX = Points(i).X
+                If Points(i).Y > MaxY Then MaxY = Points(i).Y
+                If Points(i).X < MinX Then MinX = Points(i).X
+                If Points(i).Y < MinY Then MinY = Points(i).Y
             Next
             Count += 1
         Next
 
-        rectWidth = MinX - MaxX
-        rectHeight = MinY - MaxY
+        rectWidth = MaxX - MinX
+        rectHeight = MaxY - MinY
         ' A shape with zero width or height gives an empty rectangle, and the LinearGradientBrush
         ' constructor throws on that.
-        Dim rect As New RectangleF(MaxX, MaxY, rectWidth, rectHeight)
+        Dim rect As New RectangleF(MinX, MinY, rectWidth, rectHeight)
         'Create a LinearGradientBrush that spans from the leftmost X coordinate
         'To the rightmost X coordinate
         Dim b As New Drawing2D.LinearGradientBrush(rect, Color.LightPink, Color.LightGreen, 0, False)

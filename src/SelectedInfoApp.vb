@@ -150,12 +150,12 @@ Public Class SelectedInfoApp
 				Map1.Mode = ModeType.TrackEllipse
 		End Select
 
-		Dim i As ToolBarButton
-		For Each i In ToolBar1.Buttons
+		Dim button As ToolBarButton
+		For Each button In ToolBar1.Buttons
 			' Every button except the one just clicked is released, so at most one button shows as
 			' pushed at a time.
-			If e.Button Is i = False Then
-				i.Pushed = False
+			If e.Button Is button = False Then
+				button.Pushed = False
 			End If
 		Next
 	End Sub

@@ -36,31 +36,31 @@ Public Class SpatialQueriesApp
     Private Sub PrepareLayer(ByVal Layer As Layer)
         Layer.ThresholdExtentsUnit = MapLengthUnits.US_Miles
 
-        Dim symbolRenderer As SymbolRenderer, zoomThreshold As Threshold
-        Dim symbolSymbolRenderer As SymbolRenderer, symbolZoomThreshold As Threshold
-        Dim symbolRenderer2 As SymbolRenderer, zoomThreshold2 As Threshold
+        Dim countyRenderer As SymbolRenderer, countyThreshold As Threshold
+        Dim roadRenderer As SymbolRenderer, roadThreshold As Threshold
+        Dim cityRenderer As SymbolRenderer, cityThreshold As Threshold
 
         ' Option Compare Text makes these name matches case-insensitive. A layer that matches no
         ' case is still added, with no threshold or symbol.
         Select Case Layer.ShapeName
             Case "texascounties" ' polygon shapefile
-                zoomThreshold = New Threshold(4000, 0)
-                symbolRenderer = New SymbolRenderer(New AreaSymbol(New Pen(Color.Black, 1.0F), New SolidBrush(Color.LightSkyBlue)))
-                zoomThreshold.SymbolRenderers.Add(symbolRenderer)
-                Layer.Thresholds.Add(zoomThreshold)
-                SymbolDisplayerCounty.Symbols = symbolRenderer.Symbols
+                countyThreshold = New Threshold(4000, 0)
+                countyRenderer = New SymbolRenderer(New AreaSymbol(New Pen(Color.Black, 1.0F), New SolidBrush(Color.LightSkyBlue)))
+                countyThreshold.SymbolRenderers.Add(countyRenderer)
+                Layer.Thresholds.Add(countyThreshold)
+                SymbolDisplayerCounty.Symbols = countyRenderer.Symbols
             Case "texasroads" 'polyline shapefile
-                symbolZoomThreshold = New Threshold(4000, 0)
-                symbolSymbolRenderer = New SymbolRenderer(New LineSymbol(New Pen(Color.DarkMagenta, 3.0F)))
-                symbolZoomThreshold.SymbolRenderers.Add(symbolSymbolRenderer)
-                Layer.Thresholds.Add(symbolZoomThreshold)
-                SymbolDisplayerRoad.Symbols = symbolSymbolRenderer.Symbols
+                roadThreshold = New Threshold(4000, 0)
+                roadRenderer = New SymbolRenderer(New LineSymbol(New Pen(Color.DarkMagenta, 3.0F)))
+                roadThreshold.SymbolRenderers.Add(roadRenderer)
+                Layer.Thresholds.Add(roadThreshold)
+                SymbolDisplayerRoad.Symbols = roadRenderer.Symbols
             Case "texascities" 'point shapefile
-                zoomThreshold2 = New Threshold(4000, 0)
-                symbolRenderer2 = New SymbolRenderer(New PointSymbol(PointStyleEnum.Circle, New Pen(Color.Black, 1.0F), New SolidBrush(Color.FromArgb(50, Color.DarkGreen)), 9.0F))
-                zoomThreshold2.SymbolRenderers.Add(symbolRenderer2)
-                Layer.Thresholds.Add(zoomThreshold2)
-                SymbolDisplayerCity.Symbols = symbolRenderer2.Symbols
+                cityThreshold = New Threshold(4000, 0)
+                cityRenderer = New SymbolRenderer(New PointSymbol(PointStyleEnum.Circle, New Pen(Color.Black, 1.0F), New SolidBrush(Color.FromArgb(50, Color.DarkGreen)), 9.0F))
+                cityThreshold.SymbolRenderers.Add(cityRenderer)
+                Layer.Thresholds.Add(cityThreshold)
+                SymbolDisplayerCity.Symbols = cityRenderer.Symbols
         End Select
 
         Map1.Layers.Add(Layer)
@@ -212,10 +212,7 @@ Public Class SpatialQueriesApp
     End Sub
 
 
-    ''' <summary>
-    ''' Despite its name, this handler runs on SelectedIndexChanged.
-    ''' </summary>
-    Private Sub ComboBoxSpatialRules_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxSpatialRules.SelectedIndexChanged
+    Private Sub ComboBoxSpatialRules_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxSpatialRules.SelectedIndexChanged
         SpatialQuery()
     End Sub
 End Class

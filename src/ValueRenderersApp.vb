@@ -83,9 +83,9 @@ Public Class ValueRenderersApp
                 Dim urban_t01 As MapSuite.Threshold = New MapSuite.Threshold(1000, 0)
                 ' Alpha 200/255 (about 78%) on the outline and 100/255 (about 39%) on the fill let
                 ' the state and water layers show through the urban areas.
-                Dim urban_r01_state As MapSuite.SymbolRenderer = New MapSuite.SymbolRenderer(New MapSuite.AreaSymbol(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, System.Drawing.Color.DarkRed)), New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(100, System.Drawing.Color.Red))))
-                urban_t01.SymbolRenderers.Add(urban_r01_state)
-                Me.SymbolDisplayerUrban.Symbols = urban_r01_state.Symbols
+                Dim urban_r01_urban As MapSuite.SymbolRenderer = New MapSuite.SymbolRenderer(New MapSuite.AreaSymbol(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, System.Drawing.Color.DarkRed)), New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(100, System.Drawing.Color.Red))))
+                urban_t01.SymbolRenderers.Add(urban_r01_urban)
+                Me.SymbolDisplayerUrban.Symbols = urban_r01_urban.Symbols
                 Layer.Thresholds.Add(urban_t01)
 
         End Select
@@ -94,10 +94,10 @@ Public Class ValueRenderersApp
 
     ' MouseMove Event
     Private Sub Map1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Map1.MouseMove
-        Dim word_coord As MapSuite.Geometry.PointR = Map1.ToWorldCoordinate(e.X, e.Y)
-        StatusBar1.Panels(0).Text = MapSuite.Geometry.DecimalDegrees.DecimalDegreesToDMS(word_coord)
+        Dim world_coord As MapSuite.Geometry.PointR = Map1.ToWorldCoordinate(e.X, e.Y)
+        StatusBar1.Panels(0).Text = MapSuite.Geometry.DecimalDegrees.DecimalDegreesToDMS(world_coord)
         ' The X and Y values are in Map1.MapUnit.
-        StatusBar1.Panels(1).Text = "X: " & word_coord.X & "  Y: " & word_coord.Y
+        StatusBar1.Panels(1).Text = "X: " & world_coord.X & "  Y: " & world_coord.Y
         StatusBar1.Panels(2).Text = "X: " & e.X & "  Y: " & e.Y
     End Sub
 
