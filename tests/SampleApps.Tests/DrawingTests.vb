@@ -250,13 +250,21 @@ Public Class DrawingTests
         End Using
     End Sub
 
-    ''' <summary>Clicks Print as many times as asked; each preview is snapshotted, then closed.</summary>
+    ''' <summary>
+    ''' Clicks Print as many times as asked; each preview is snapshotted, then closed. Any other dialog
+    ''' on the way, such as Mono's message that no printer is installed, is closed too and fails the
+    ''' test, which would otherwise wait on it for ever.
+    ''' </summary>
     Private Shared Function Previews(ByVal form As Form, ByVal prints As Integer) As List(Of Bitmap)
-        Dim shots As New List(Of Bitmap)
+        Dim shots As New List(Of Bitmap), others As New List(Of String)
         Dim closer As New Timer With {.Interval = 300}
         AddHandler closer.Tick, Sub()
-                                    For Each f As PrintPreviewDialog In Application.OpenForms.OfType(Of PrintPreviewDialog)().ToList()
-                                        shots.Add(FormHost.Snapshot(f.PrintPreviewControl))
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(open) open IsNot form AndAlso open.Modal).ToList()
+                                        If TypeOf f Is PrintPreviewDialog Then
+                                            shots.Add(FormHost.Snapshot(CType(f, PrintPreviewDialog).PrintPreviewControl))
+                                        Else
+                                            others.Add(f.Text)
+                                        End If
                                         f.Close()
                                     Next
                                 End Sub
@@ -265,6 +273,7 @@ Public Class DrawingTests
             FormHost.ClickButton(FormHost.Find(Of ToolBar)(form, "ToolBar1"), "Print")
         Next
         closer.Stop()
+        Assert.Empty(others)
         Return shots
     End Function
 
